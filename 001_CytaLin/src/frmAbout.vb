@@ -1,0 +1,54 @@
+Option Strict On
+Option Explicit On
+Option Infer Off
+
+Public Class frmAbout
+  Private m_sRegWho As String
+  Private r As Boolean = False
+  Public Property sRegWho As String
+    Get
+      Return m_sRegWho
+    End Get
+    Set(value As String)
+      m_sRegWho = value
+      lblWho.Text = value
+    End Set
+  End Property
+
+  Public Property ru As Boolean
+    Get
+      Return r
+    End Get
+    Set(Value As Boolean)
+      ' Setting this rewrites lblReg's text and color. Until it is set, the label keeps its
+      ' designer text.
+      r = Value
+      If r Then
+        lblReg.ForeColor = Color.Black
+        lblReg.Text = "Registered To:"
+      Else
+        lblReg.ForeColor = Color.Red
+        lblReg.Text = "Unregistered Version"
+      End If
+    End Set
+  End Property
+
+  Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    ' Hides rather than closes, so the instance and its property values remain for the next
+    ' showing.
+    Me.Hide()
+  End Sub
+
+  Private Sub frmAbout_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    lblVersion.Text = "V." & Application.ProductVersion
+  End Sub
+
+  Private Sub cmdViewLicense_Click(sender As Object, e As EventArgs) Handles cmdViewLicense.Click
+    dlgViewLicense.ShowDialog()
+  End Sub
+
+
+  Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+    System.Diagnostics.Process.Start("http://www.envelopeapp.example")
+  End Sub
+End Class
