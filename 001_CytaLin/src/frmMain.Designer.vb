@@ -117,7 +117,7 @@ Partial Class frmMain
         Me.ListToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.sfdBackupFile = New System.Windows.Forms.SaveFileDialog()
-        Me.CytaLinDataSet1 = New CytaLinDataSet1()
+        Me.CytaLinDataSet1 = New CytaLinDataSet()
         Me.CalendarColumn1 = New CalendarColumn()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
