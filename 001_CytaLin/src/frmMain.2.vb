@@ -183,6 +183,7 @@ Partial Public Class frmMain
                     MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' Leaving here skips saving LastFile and the recent list, even though m_DAO
                 ' already points at this connection.
+                frmChooseFile.Dispose()
                 Exit Sub
             Else
                 If m_DAO.CreateDatabase(sConToOpen) Then
@@ -199,6 +200,9 @@ Partial Public Class frmMain
         If (frmChooseFile.bDontAsk = True) Then
             My.Settings.OpenLastFile = True
         End If
+        ' The chooser's answer served this opening only: a later reopen (Backup) or File > Open
+        ' gets a new chooser, so it does not take the create branch again.
+        frmChooseFile.Dispose()
         My.Settings.Save()
 
         ' For example, "DataSource=C:\b.sdf" is shown as "BudgetFile:C:\b.sdf".

@@ -51,11 +51,28 @@ namespace System.Data.SqlServerCe
 
         public override void Open()
         {
-            string file = Database;
+            string file = OnDisk(Database);
             if (!File.Exists(file))
-                throw new InvalidOperationException("The database file cannot be found. Path = " + file);
+                throw new InvalidOperationException("The database file cannot be found. Path = " + Database);
             Inner = new SqliteConnection("Data Source=" + file);
             Inner.Open();
+        }
+
+        // A file name on Windows ignores case: find the file's spelling on disk.
+        private static string OnDisk(string file)
+        {
+            string path = "/";
+            foreach (string part in Path.GetFullPath(file.Replace('\\', '/')).Split('/'))
+            {
+                if (part.Length == 0) continue;
+                string found = null;
+                if (Directory.Exists(path))
+                    foreach (string entry in Directory.GetFileSystemEntries(path))
+                        if (string.Equals(Path.GetFileName(entry), part, StringComparison.OrdinalIgnoreCase))
+                            found = entry;
+                path = found ?? Path.Combine(path, part);
+            }
+            return path;
         }
 
         public override void Close()
