@@ -34,9 +34,9 @@ Public Class frmAbout
   End Property
 
   Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-    ' Hides rather than closes, so the instance and its property values remain for the next
-    ' showing.
-    Me.Hide()
+    ' Closing a form shown with ShowDialog only hides it, so the instance and its property values
+    ' remain for the next showing.
+    Me.Close()
   End Sub
 
   Private Sub frmAbout_Activated(sender As Object, e As EventArgs) Handles Me.Activated

@@ -79,6 +79,6 @@ Public Class frmBalancePrint
   End Function
 
   Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
-    Me.Hide()
+    Me.Close()
   End Sub
 End Class

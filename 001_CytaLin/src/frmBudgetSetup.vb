@@ -446,11 +446,11 @@ Public Class frmBudgetSetup
             'they are in edit mode, check with them that it's ok to close
             If MessageBox.Show("Are you sure you wish to quit without saving your changes?", "Question", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 ClearFields()
-                ' Hide keeps this instance and its control state instead of disposing the form.
-                Me.Hide()
+                ' Closing a dialog only hides it: this instance and its control state are kept.
+                Me.Close()
             End If
         Else
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 

@@ -31,7 +31,7 @@ Public Class frmChooseFile
         If ofdOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim s As String = ofdOpen.FileName
             m_sSelectedFile = s
-            Me.Hide()
+            Me.Close()
         End If
 
     End Sub
@@ -67,7 +67,7 @@ Public Class frmChooseFile
             Exit Sub
         End If
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub frmChooseFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -104,9 +104,9 @@ Public Class frmChooseFile
             Exit Sub
         End If
 
-        ' Hide rather than Close keeps the form and its state readable through SelectedFile,
-        ' CreateFile and bDontAsk.
-        Me.Hide()
+        ' Closing a dialog only hides it, so the form and its state stay readable through
+        ' SelectedFile, CreateFile and bDontAsk.
+        Me.Close()
 
     End Sub
 End Class

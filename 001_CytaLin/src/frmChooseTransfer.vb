@@ -84,7 +84,7 @@ Public Class frmChooseTransfer
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         m_sRet = "CANCEL"
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdTransfer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransfer.Click
@@ -99,8 +99,8 @@ Public Class frmChooseTransfer
         m_roTransferTo = roTransferTo
 
         m_sRet = "GOOD"
-        ' Hide instead of Close, so the caller can still read Response and ToTransfer afterwards.
-        Me.Hide()
+        ' Closing a dialog only hides it, so the caller can still read Response and ToTransfer.
+        Me.Close()
     End Sub
 
 #Region " Private Helper Functions "

@@ -214,8 +214,8 @@ Public Class frmDepositPay
     ''' User hit's cancel, hide the window
     ''' </summary>
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        ' The form is hidden, not closed, so its instance and properties stay usable.
-        Me.Hide()
+        ' Closing a dialog only hides it, so its instance and properties stay usable.
+        Me.Close()
     End Sub
     ''' <summary>
     ''' User want's to edit the income source's allocations
@@ -297,7 +297,7 @@ Public Class frmDepositPay
                 MessageBox.Show("Unable to insert one or more folder transfers!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             Else
-                Me.Hide()
+                Me.Close()
             End If
 
         Else

@@ -78,9 +78,9 @@ Public Class frmFind
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         clear()
-        ' Hidden, not closed, so the same instance keeps its DAO and bDeleted flag for the next
-        ' use.
-        Me.Hide()
+        ' Closing a dialog only hides it, so the same instance keeps its DAO and bDeleted flag for
+        ' the next use.
+        Me.Close()
     End Sub
 
     Private Sub PopulateResults(ByVal sSql As String)

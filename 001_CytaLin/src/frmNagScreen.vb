@@ -25,8 +25,8 @@ Public Class frmNagScreen
 
     Private Sub cmdContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdContinue.Click
 
-        ' Hiding ends a ShowDialog without disposing the form, so the caller can still read reg.
-        Me.Hide()
+        ' Closing ends a ShowDialog without disposing the form, so the caller can still read reg.
+        Me.Close()
 
     End Sub
 
@@ -34,9 +34,9 @@ Public Class frmNagScreen
 
         Dim dr As DialogResult = dlgEnterRegistration.ShowDialog()
         If dr = Windows.Forms.DialogResult.OK Then
-            ' Set before hiding so the caller sees it when ShowDialog returns.
+            ' Set before closing so the caller sees it when ShowDialog returns.
             Me.bReg = True
-            Me.Hide()
+            Me.Close()
         End If
 
     End Sub

@@ -41,7 +41,7 @@ Public Class frmReconcile
     End Property
 
     ''' <summary>
-    ''' The form is hidden rather than closed, so one instance is reused; the page loads only on the
+    ''' Closing the dialog only hides it, so one instance is reused; the page loads only on the
     ''' first showing so that later showings keep the page the user browsed to.
     ''' </summary>
     Public Sub ShowReconcileWindow()
@@ -250,7 +250,7 @@ Public Class frmReconcile
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdBalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBalance.Click
@@ -291,7 +291,7 @@ Public Class frmReconcile
         ' reverts it.
         m_oDAO.UpdateTransaction(slTranUnChecked, "N")
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Public Function FormatDate(ByVal sYYYYMMDD As String) As String

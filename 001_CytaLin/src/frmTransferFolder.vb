@@ -76,8 +76,8 @@ Public Class frmTransferFolder
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ClearFields()
-        ' Hide, not Close, keeps the form so it can be shown again.
-        Me.Hide()
+        ' Closing a dialog only hides it, so the form can be shown again.
+        Me.Close()
     End Sub
     Private Sub ClearFields()
         txtTransfAmount.Text = ""
@@ -89,7 +89,7 @@ Public Class frmTransferFolder
     Private Sub cmdTransfer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransfer.Click
         If BalanceOk() Then
             DoTransfer()
-            Me.Hide()
+            Me.Close()
         Else
             lblFolderOneBalance.ForeColor = Color.Red
             MessageBox.Show("Transfer amount exceeds available balance! Please adjust transfer amount!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)

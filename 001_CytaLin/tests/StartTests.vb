@@ -32,6 +32,8 @@ Public Class StartTests
         Dim seen As List(Of String) = Nothing
         Dim main As frmMain = StartMain(sCon, seen)
         Assert.Equal(1, seen.Count)
+        ' The nag screen's Continue leaves the main window usable.
+        Assert.True(main.Enabled)
         Assert.True(main.BuyNowToolStripMenuItem1.Available)
         Assert.Equal(sCon.Replace("DataSource=", "BudgetFile:"), main.tsslDataSource.Text)
         Assert.Equal(0, main.lvAccounts.Items.Count)
