@@ -683,7 +683,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Columns are picked by position, not name, so these indexes depend on the column order
-    ''' returned by GetTransactionsForAcct: 2 is the date, 6 the amount and 8 the status code.
+    ''' returned by GetTransactionsForAcct: 2 is the date, 6 the amount and 7 the status code.
     ''' </summary>
     Private Sub dgvTransactions_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvTransactions.CellFormatting
         If e.ColumnIndex = 6 Then
@@ -700,7 +700,7 @@ Partial Public Class frmMain
         ' Status codes map as R to Reconciled, C to Cleared, X to Internal and N to a blank; new
         ' transactions are inserted with "N", so they show no status. Any other code is shown as
         ' stored.
-        If e.ColumnIndex = 8 Then
+        If e.ColumnIndex = 7 Then
             e.FormattingApplied = True
             If e.Value = "R" Then
                 e.Value = "Reconciled"

@@ -50,16 +50,17 @@ Public Class TransactionTests
     <Fact>
     Public Sub RegisterShowsDatesStatusWordsAndRedNegatives()
         Dim main As frmMain = AccountFolderTests.StartWithFolders("Food")
-        Dim e As New DataGridViewCellFormattingEventArgs(6, 0, -3.5D, GetType(String), New DataGridViewCellStyle())
+        Dim oDAO As DataAccess = AccountFolderTests.DAO(main)
+        oDAO.InsertTransaction(5, "20261202", "Grocer", "", FIRST_FOLDER, "-3.5", ACCOUNT, "R")
+        oDAO.InsertTransaction(6, "20261203", "Bakery", "", FIRST_FOLDER, "-1", ACCOUNT, "C")
+        CallPrivate(main, "ReloadEverything")
+        Dim cells = Function(sColumn As String) main.dgvTransactions.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(sColumn).FormattedValue)).ToArray()
+        Assert.Equal({" ", "Reconciled", "Cleared"}, cells("Cleared"))
+        Assert.Equal({"12/01/2026", "12/02/2026", "12/03/2026"}, cells("Date"))
+        Assert.Equal({"$100.00", "($3.50)", "($1.00)"}, cells("Amount"))
+        Dim e As New DataGridViewCellFormattingEventArgs(main.dgvTransactions.Columns("Amount").Index, 1, -3.5D, GetType(String), New DataGridViewCellStyle())
         CallPrivate(main, "dgvTransactions_CellFormatting", main.dgvTransactions, e)
         Assert.Equal(Color.Red, e.CellStyle.ForeColor)
-        Assert.Equal("($3.50)", e.Value)
-        For Each pair As String() In {New String() {"R", "Reconciled"}, New String() {"C", "Cleared"}, New String() {"N", " "}}
-            e = New DataGridViewCellFormattingEventArgs(8, 0, pair(0), GetType(String), New DataGridViewCellStyle())
-            CallPrivate(main, "dgvTransactions_CellFormatting", main.dgvTransactions, e)
-            Assert.Equal(pair(1), e.Value)
-        Next
-        Assert.Equal("12/01/2026", main.dgvTransactions.Rows(0).Cells(2).FormattedValue)
         main.Close()
     End Sub
 

@@ -53,7 +53,8 @@ Friend Module Ui
         Public ReadOnly Seen As New List(Of String)
         Private ReadOnly m_qAnswers As Queue(Of Action(Of Form))
         Private ReadOnly m_tmr As New Timer With {.Interval = 30}
-        Private ReadOnly m_hsAnswered As New HashSet(Of Form)
+        ' Forms whose answer is still running: a window they open is answered first.
+        Private ReadOnly m_hsBusy As New HashSet(Of Form)
 
         Public Sub New(ByVal answers() As Action(Of Form))
             m_qAnswers = New Queue(Of Action(Of Form))(answers)
@@ -64,16 +65,21 @@ Friend Module Ui
         Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
             Dim top As Form = Nothing
             For Each f As Form In Application.OpenForms
-                If Not f.Visible Then m_hsAnswered.Remove(f)
-                If f.Visible AndAlso f.Modal AndAlso Not m_hsAnswered.Contains(f) Then top = f
+                If f.Visible AndAlso f.Modal Then top = f
             Next
-            If top Is Nothing Then Exit Sub
-            m_hsAnswered.Add(top)
+            If top Is Nothing OrElse m_hsBusy.Contains(top) Then Exit Sub
+            m_hsBusy.Add(top)
             Seen.Add(TextOf(top))
             Dim answer As Action(Of Form) = Reply(DialogResult.Cancel)
             If m_qAnswers.Count > 0 Then answer = m_qAnswers.Dequeue()
             ' Run after this tick, so that a window the answer opens is answered in turn.
-            top.BeginInvoke(New MethodInvoker(Sub() answer(top)))
+            top.BeginInvoke(New MethodInvoker(Sub()
+                                                  Try
+                                                      answer(top)
+                                                  Finally
+                                                      m_hsBusy.Remove(top)
+                                                  End Try
+                                              End Sub))
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
