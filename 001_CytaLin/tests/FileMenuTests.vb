@@ -13,6 +13,10 @@ Public Class FileMenuTests
 
     ' Starts with the chooser, as on a first run, and gives it the answers that follow the nag screen.
     Private Shared Function StartChoosing(ByVal ParamArray answers() As Action(Of Form)) As frmMain
+        Return StartChoosing(New List(Of String), answers)
+    End Function
+
+    Private Shared Function StartChoosing(ByVal seen As List(Of String), ByVal ParamArray answers() As Action(Of Form)) As frmMain
         MyProject.Forms.frmMain = Nothing
         MySettings.Default.OpenLastFile = False
         Dim main As frmMain = MyProject.Forms.frmMain
@@ -21,6 +25,7 @@ Public Class FileMenuTests
         End Using
         Using a = Answer(answers)
             Click(main, "tmrStartup_Tick")
+            seen.AddRange(a.Seen)
         End Using
         Return main
     End Function
@@ -52,16 +57,7 @@ Public Class FileMenuTests
         Dim sCon As String = StartTests.NewFile()
         Dim sPath As String = sCon.Replace("DataSource=", "")
         Dim seen As New List(Of String)
-        MyProject.Forms.frmMain = Nothing
-        MySettings.Default.OpenLastFile = False
-        Dim main As frmMain = MyProject.Forms.frmMain
-        Using a = Answer(Continue_())
-            main.Show()
-        End Using
-        Using a = Answer(Sub(f) Click(f, "cmdCreateNewFile_Click"), ChooseFile(Chooser.sfdSave, sPath), Reply(DialogResult.Yes), Reply(DialogResult.OK))
-            Click(main, "tmrStartup_Tick")
-            seen = a.Seen
-        End Using
+        Dim main As frmMain = StartChoosing(seen, Sub(f) Click(f, "cmdCreateNewFile_Click"), ChooseFile(Chooser.sfdSave, sPath), Reply(DialogResult.Yes), Reply(DialogResult.OK))
         Assert.Contains("This specified database already exists!", seen)
         main.Close()
     End Sub
