@@ -15,7 +15,8 @@ Partial Public Class TransactionsForEnv
 
         Public Sub New()
             MyBase.New("Transaction")
-            ' Rows added here take temporary negative idents until the database gives them theirs.
+            ' Rows added here take temporary negative idents. The adapter does not read the new
+            ' ident back, so an added row keeps its temporary one until the table is filled again.
             Dim colIdent As DataColumn = Columns.Add("ident", GetType(Integer))
             colIdent.AutoIncrement = True
             colIdent.AutoIncrementSeed = -1

@@ -91,9 +91,14 @@ Public Class frmBudgetSetup
         'Are we coming from the deposit entry
         If Not String.IsNullOrEmpty(m_sSourceFromDeposit) Then
             LoadExistingData(m_sSourceFromDeposit)
+            ' The source Deposit asked for serves this opening only.
+            m_sSourceFromDeposit = String.Empty
             ' Set after loading so Save takes the replace path, and the CheckedChanged event
             ' brings the source combo box forward.
             optExisting.Checked = True
+        Else
+            ' Any other opening starts at the source choice, whatever an earlier opening left.
+            Cancel()
         End If
     End Sub
 
@@ -426,6 +431,10 @@ Public Class frmBudgetSetup
 
     Private Sub Cancel()
         'cancels editing/creating an income source
+        ' Listed folders go back to the combo box, so every folder can be chosen again.
+        For Each oLVItem As ListViewItem In lvAllocations.Items
+            cmbEnvelopes.Items.Add(oLVItem.Text)
+        Next
         lvAllocations.Items.Clear()
         txtAmountLeft.Text = ""
         txtMemo.Text = ""

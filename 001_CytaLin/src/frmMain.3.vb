@@ -164,16 +164,17 @@ Partial Public Class frmMain
             txtAmount.BackColor = Color.White
         End If
 
-        ' The sign is applied by rewriting the text box itself, so a debit of "$12.50" becomes
-        ' "-$12.50" and CleanseAmount later passes "-12.50" to the insert.
-        If cmbType.Text = "DEBIT" Then
-            txtAmount.Text = "-" & txtAmount.Text
-        End If
-
         ' With no folder chosen, the prompt appears in the balance label instead of a message box.
         If cbEnvelopes.SelectedIndex = -1 Then
             lblBalance.Text = "SELECT FOLDER"
             bReturnValue = False
+        End If
+
+        ' The sign is applied by rewriting the text box itself, so a debit of "$12.50" becomes
+        ' "-$12.50" and CleanseAmount later passes "-12.50" to the insert. A refused entry keeps
+        ' the text as typed, so the retry is signed once.
+        If bReturnValue AndAlso cmbType.Text = "DEBIT" Then
+            txtAmount.Text = "-" & txtAmount.Text
         End If
 
         Return bReturnValue
@@ -309,7 +310,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub DeleteTransactionToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteTransactionToolStripMenuItem.Click
+    Private Sub DeleteTransactionToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteTransactionToolStripMenuItem.Click, cmdDeleteTransaction.Click
         If dgvTransactions.SelectedRows.Count < 1 Then
             MessageBox.Show("Please select a transaction to delete!", "ERROR", _
                         MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -483,7 +484,7 @@ Partial Public Class frmMain
         e.Effect = DragDropEffects.Move
     End Sub
 
-    Private Sub tsbBalance_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbBalance.Click
+    Private Sub tsbBalance_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbBalance.Click, ReconcileToolStripMenuItem1.Click
         'reconcile
         If lvAccounts.SelectedItems.Count < 1 Then
             MessageBox.Show("No account selected!", "ERROR", _

@@ -379,7 +379,7 @@ Partial Public Class frmMain
             End If
 
             'Now let's decide if we need to transfer the balance to another envelope
-            If String.IsNullOrEmpty(envToDel.getFieldAsString("balance")) OrElse envToDel.getFieldAsInt("balance") = 0 Then
+            If String.IsNullOrEmpty(envToDel.getFieldAsString("balance")) OrElse Decimal.Parse(envToDel.getFieldAsString("balance")) = 0 Then
                 'No balance so just delete
                 If Not m_DAO.DeleteEnvelope(envToDel.getFieldAsInt("ident")) Then
                     MessageBox.Show("Unable to delete folder!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -53,12 +53,11 @@ Public Class frmReconcile
             End If
         End If
 
-        ' Totals start from zero on each showing; they are rebuilt only by GetUnclearedBalance
-        ' when an item is ticked or unticked.
-        dUnclearedChecks = 0.0
-        dUnclearedDeposits = 0.0
+        ' The totals are rebuilt from the loaded lists on each showing, and again by
+        ' GetUnclearedBalance when an item is ticked or unticked.
         LoadDebits()
         LoadCredits()
+        GetUnclearedBalance()
         Me.ShowDialog()
     End Sub
 

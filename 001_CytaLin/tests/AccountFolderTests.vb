@@ -131,8 +131,10 @@ Public Class AccountFolderTests
         End Using
         Assert.Equal(2, main.lvEnvelopes.Items.Count)
 
-        ' Food holds 100.00: Cancel in frmChooseTransfer keeps it.
-        main.lvEnvelopes.Items(0).Selected = True
+        ' Rent holds 0.40, under a dollar: Cancel in frmChooseTransfer keeps it.
+        DAO(main).InsertTransaction(0, "20261202", "Coins", "", FIRST_FOLDER + 1, "0.40", ACCOUNT)
+        CallPrivate(main, "ReloadEverything")
+        main.lvEnvelopes.Items(1).Selected = True
         Using a = Answer(Reply(DialogResult.Yes), Sub(f) Click(f, "cmdCancel_Click"))
             Click(main, "DeleteEnvelopeToolStripMenuItem_Click")
         End Using
@@ -149,7 +151,7 @@ Public Class AccountFolderTests
         End Using
         Assert.Equal(1, main.lvEnvelopes.Items.Count)
         Assert.Equal("Rent", main.lvEnvelopes.Items(0).Text)
-        Assert.Equal("$100.00", main.lvEnvelopes.Items(0).SubItems(1).Text)
+        Assert.Equal("$100.40", main.lvEnvelopes.Items(0).SubItems(1).Text)
         Dim dtX As DataTable = DAO(main).DoSearch("SELECT Amount FROM [Transaction] WHERE Cleared='X' ORDER BY Amount")
         Assert.Equal({-100D, 100D}, dtX.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
         main.Close()

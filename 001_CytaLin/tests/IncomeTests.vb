@@ -34,6 +34,7 @@ Public Class IncomeTests
         Dim main As frmMain = AccountFolderTests.StartWithFolders("Food", "Rent")
         Dim bSaveAtFirst As Boolean = True
         Dim sMemo As String = ""
+        Dim iFoldersAfterSave As Integer = 0
         Dim seen As List(Of String) = Nothing
         Using a = Answer(Sub(f)
                              Dim b As frmBudgetSetup = CType(f, frmBudgetSetup)
@@ -51,12 +52,14 @@ Public Class IncomeTests
                              sMemo = b.txtMemo.Text
                              Click(b, "cmdAdd_Click")
                              Click(b, "cmdSave_Click")
+                             iFoldersAfterSave = b.cmbEnvelopes.Items.Count
                              Click(b, "cmdClose_Click")
                          End Sub, Reply(DialogResult.OK))
             Click(main, "tslbDepositWizard_Click")
             seen = a.Seen
         End Using
         Assert.False(bSaveAtFirst)
+        Assert.Equal(2, iFoldersAfterSave)
         Assert.Equal("monthly", sMemo)
         Assert.Equal("Income Source Add/Update Succeeded", seen(1))
         Dim oDAO As DataAccess = AccountFolderTests.DAO(main)
@@ -193,6 +196,16 @@ Public Class IncomeTests
         Assert.Equal(Color.Red, rowColor)
         Assert.Equal(2, iAdjustRows)
         Assert.Equal(1, oDAO.GetTransactionCount())
+
+        ' The source Deposit asked for served that opening only.
+        Dim bChoiceOpen As Boolean = False
+        Using a = Answer(Sub(f)
+                             bChoiceOpen = CType(f, frmBudgetSetup).GroupBox1.Enabled
+                             Click(f, "cmdClose_Click")
+                         End Sub, Reply(DialogResult.Yes))
+            Click(main, "IncomeSourceSetupToolStripMenuItem_Click")
+        End Using
+        Assert.True(bChoiceOpen)
         main.Close()
     End Sub
 

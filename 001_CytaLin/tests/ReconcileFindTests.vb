@@ -67,6 +67,27 @@ Public Class ReconcileFindTests
         main.Close()
     End Sub
 
+    ' Opened from the Accounts menu with the pay cleared and nothing ticked: the -30.00 payment
+    ' is outstanding, so a statement balance of 80.00 leaves no difference.
+    <Fact>
+    Public Sub ReconcileCountsOutstandingItemsFromTheStart()
+        Dim main As frmMain = StartWithRegister()
+        AccountFolderTests.DAO(main).UpdateTransaction(New List(Of String) From {CStr(FOOD)}, "C")
+        Dim sDifference As String = ""
+        Using a = Answer(Sub(f)
+                             Dim r As frmReconcile = CType(f, frmReconcile)
+                             r.txtStatementBalance.Text = "80"
+                             CallPrivate(r, "txtStatementBalance_LostFocus", r, EventArgs.Empty)
+                             sDifference = r.txtDifference.Text
+                             Click(r, "cmdBalance_Click")
+                         End Sub)
+            main.ReconcileToolStripMenuItem1.PerformClick()
+        End Using
+        Assert.Equal("$0.00", sDifference)
+        Assert.Equal("R,N,R", Statuses(main))
+        main.Close()
+    End Sub
+
     <Fact>
     Public Sub ReconcileNeedsAnAccountWithABalance()
         Dim main As frmMain = StartTests.StartMain(StartTests.NewFile())

@@ -34,16 +34,21 @@ Public Class TransactionTests
     <Fact>
     Public Sub AddRefusesMissingFieldsAndNoFolder()
         Dim main As frmMain = AccountFolderTests.StartWithFolders("Food")
-        ' No folder is chosen after a start.
+        ' No folder is chosen after a start. The refused debit keeps its amount as typed.
+        main.cmbType.Text = "DEBIT"
         main.txtPayTo.Text = "Grocer"
         main.txtAmount.Text = "5"
         Click(main, "cmdAddTransaction_Click")
         Assert.Equal("SELECT FOLDER", main.lblBalance.Text)
         Assert.Equal(Color.White, main.txtPayTo.BackColor)
+        Assert.Equal("5", main.txtAmount.Text)
         Enter(main, "CREDIT", "", "", 0)
         Assert.Equal(Color.Yellow, main.txtPayTo.BackColor)
         Assert.Equal(Color.Yellow, main.txtAmount.BackColor)
-        Assert.Equal(1, AccountFolderTests.DAO(main).GetTransactionCount())
+        ' The corrected retry is stored once, as a negative amount.
+        Enter(main, "DEBIT", "Grocer", "5", 0)
+        Dim dt As DataTable = AccountFolderTests.DAO(main).DoSearch("SELECT Amount FROM [Transaction] ORDER BY ident")
+        Assert.Equal({100D, -5D}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
         main.Close()
     End Sub
 
@@ -75,7 +80,7 @@ Public Class TransactionTests
         main.dgvTransactions.Rows(1).Selected = True
         Dim seen As List(Of String) = Nothing
         Using a = Answer(Reply(DialogResult.Yes))
-            Click(main, "DeleteTransactionToolStripMenuItem_Click")
+            main.cmdDeleteTransaction.PerformClick()
             seen = a.Seen
         End Using
         Assert.Contains("To: Salary", seen(0))
