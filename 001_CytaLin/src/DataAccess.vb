@@ -29,7 +29,7 @@ Public Class DataAccess
     Sub New(ByVal sConString As String, Optional ByVal bCreate As Boolean = False)
         MyBase.New(sConString)
 
-        logger = log4net.LogManager.GetLogger(CStr(TypeOf Me Is DataAccess))
+        logger = log4net.LogManager.GetLogger(GetType(DataAccess))
     End Sub
 
     ''' <summary>
@@ -182,10 +182,10 @@ Public Class DataAccess
 
         sSql = "SELECT        x.ident, x.CheckNum, x.Date, x.PayTo, Envelopes.sName, x.Memo, x.Amount, Accounts.ShortDesc, x.Cleared, SUM(y.Amount) AS balance "
         sSql &= "FROM            [Transaction] AS x INNER JOIN "
-        ' SUM(y.Amount) is a running total over every row with an ident up to x's. For example,
-        ' idents 1, 2, 3 with amounts 10, -4, 5 give 11 for ident 3. y has no account or Cleared
+        ' SUM(y.Amount) is a running total over the account's rows with an ident up to x's. For
+        ' example, idents 1, 2, 3 with amounts 10, -4, 5 give 11 for ident 3. y has no Cleared
         ' filter.
-        sSql &= "[Transaction] AS y ON x.ident >= y.ident LEFT OUTER JOIN "
+        sSql &= "[Transaction] AS y ON x.ident >= y.ident AND y.Account = x.Account LEFT OUTER JOIN "
         sSql &= "Envelopes ON x.Envelope = Envelopes.ident LEFT OUTER JOIN "
         sSql &= "Accounts ON x.Account = Accounts.ident "
         ' Only 'N' and 'C' rows are listed. 'X' and any other status are left out.
@@ -212,13 +212,13 @@ Public Class DataAccess
     ''' <summary>
     ''' Delete an entire income source for this account
     ''' </summary>
-    Function deleteIncomeSource(ByVal iAccount As Integer, ByVal sSourceName As String) As Boolean
+    Function deleteIncomeSource(ByVal iAccount As Integer, ByVal sSourceName As String, Optional ByVal oTransaction As Object = Nothing) As Boolean
         Try
             ' Deleting on SourceName and AccountIdent removes the 'S' header and all of its 'T'
             ' allocations together.
             Dim sSql As String = "DELETE FROM IncomeSources WHERE AccountIdent=" & iAccount & " AND "
             sSql &= "SourceName='" & SqlText(sSourceName) & "'"
-            Return executeNonQuery(sSql)
+            Return executeNonQuery(sSql, oTransaction)
         Catch ex As Exception
             logger.Error("Exception in deleteIncomeSource(): " & ex.Message)
             Return False
@@ -330,17 +330,17 @@ Public Class DataAccess
 
     ''' <summary>
     ''' roSource needs the fields Name, AccountIdent and TotalAmount. Each allocation needs
-    ''' Envelope, Amount and Memo. Nothing here wraps the inserts in a database transaction, so rows
-    ''' already written stay if a later step fails.
+    ''' Envelope, Amount and Memo. The inserts run in oTransaction when one is given; without one,
+    ''' rows already written stay if a later step fails.
     ''' </summary>
-    Public Function InsertIncomeSource(ByVal roSource As Record, ByVal lAlloc As List(Of Record)) As Boolean
+    Public Function InsertIncomeSource(ByVal roSource As Record, ByVal lAlloc As List(Of Record), Optional ByVal oTransaction As Object = Nothing) As Boolean
 
         Try
             Dim sSql As String
             sSql = "INSERT INTO IncomeSources (SourceName, AccountIdent, Amount, RecordType) VALUES "
             sSql &= "('" & SqlText(roSource.getFieldAsString("Name")) & "', " & SqlInteger(roSource.getFieldAsString("AccountIdent")) & ", " & SqlNumber(roSource.getFieldAsString("TotalAmount")) & ", 'S')"
             ' Allocations are written only after the header row succeeds.
-            If executeNonQuery(sSql) = True Then
+            If executeNonQuery(sSql, oTransaction) = True Then
                 'now add all the allocatations
                 Dim roAlloc As Record
                 Dim bRet As Boolean = True
@@ -349,7 +349,7 @@ Public Class DataAccess
                 For Each roAlloc In lAlloc
                     sSql = "INSERT INTO IncomeSources (SourceName, AccountIdent, Envelope, Amount, RecordType, Note) VALUES "
                     sSql &= "('" & SqlText(roSource.getFieldAsString("Name")) & "', " & SqlInteger(roSource.getFieldAsString("AccountIdent")) & ", " & SqlInteger(roAlloc.getFieldAsString("Envelope")) & ", " & SqlNumber(roAlloc.getFieldAsString("Amount")) & ", 'T', '" & SqlText(roAlloc.getFieldAsString("Memo")) & "')"
-                    If executeNonQuery(sSql) = False Then
+                    If executeNonQuery(sSql, oTransaction) = False Then
                         bRet = False
                     End If
                 Next
@@ -370,7 +370,7 @@ Public Class DataAccess
     ''' The defaults give an uncleared ('N'), standalone row with an empty TransfRec. A non-numeric
     ''' sAmount throws inside SqlNumber and is returned as False without logging.
     ''' </summary>
-    Public Function InsertTransaction(ByVal iCheckNum As Integer, ByVal sDate As String, ByVal sPayTo As String, ByVal sMemo As String, ByVal iEnvelope As Integer, ByVal sAmount As String, ByVal iAccount As Integer, Optional ByVal sStatus As String = "N", Optional ByVal sTransfIdent As String = "") As Boolean
+    Public Function InsertTransaction(ByVal iCheckNum As Integer, ByVal sDate As String, ByVal sPayTo As String, ByVal sMemo As String, ByVal iEnvelope As Integer, ByVal sAmount As String, ByVal iAccount As Integer, Optional ByVal sStatus As String = "N", Optional ByVal sTransfIdent As String = "", Optional ByVal oTransaction As Object = Nothing) As Boolean
         Dim sSql As String
         Try
             sSql = "INSERT INTO [Transaction] (CheckNum, Date, PayTo, Memo, Envelope, Amount, Account, Cleared, TransfRec) Values ("
@@ -383,7 +383,7 @@ Public Class DataAccess
             sSql &= "" & iAccount & ", "
             sSql &= "'" & SqlText(sStatus) & "', "
             sSql &= "'" & SqlText(sTransfIdent) & "')"
-            Return executeNonQuery(sSql)
+            Return executeNonQuery(sSql, oTransaction)
 
         Catch ex As Exception
             Return False
@@ -393,15 +393,15 @@ Public Class DataAccess
     Public Function UpdateTransaction(ByVal alTransactions As List(Of String), ByVal sStatus As String) As Boolean
         Dim sCrit As String
         Try
-
+            ' No idents means nothing to change.
+            If alTransactions.Count = 0 Then Return True
             sCrit = "UPDATE [Transaction] set Cleared='" & SqlText(sStatus) & "' WHERE "
             For Each s As String In alTransactions
                 sCrit = sCrit & "ident='" & SqlText(s) & "' OR "
             Next
             'get rid of the last "or"
             sCrit = sCrit.Trim.TrimEnd("R"c).TrimEnd("O"c)
-            executeNonQuery(sCrit)
-            Return True
+            Return executeNonQuery(sCrit)
         Catch ex As Exception
             logger.Error("Exception in UpdateTransaction: " & ex.Message)
             Return False
@@ -418,14 +418,14 @@ Public Class DataAccess
     Public Function CreateTables() As Boolean
         Try
 
-            executeNonQuery(DataAccess.m_sAccountsCreate)
+            Dim bRet As Boolean = executeNonQuery(DataAccess.m_sAccountsCreate)
 
-            executeNonQuery(DataAccess.m_sEnvelopCreate)
+            bRet = executeNonQuery(DataAccess.m_sEnvelopCreate) And bRet
 
-            executeNonQuery(DataAccess.m_sTransactionCreate)
+            bRet = executeNonQuery(DataAccess.m_sTransactionCreate) And bRet
 
-            executeNonQuery(DataAccess.m_sIncomeSourcesCreate)
-            Return True
+            bRet = executeNonQuery(DataAccess.m_sIncomeSourcesCreate) And bRet
+            Return bRet
         Catch ex As Exception
             logger.Error("Exception creating tables: " & ex.Message)
             Return False

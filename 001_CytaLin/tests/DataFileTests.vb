@@ -26,6 +26,16 @@ Public Class DataFileTests
         Assert.Equal("pw", lAccounts(0).getFieldAsString("Password"))
     End Sub
 
+    ' Makes the data file refuse the credit half of every folder transfer, as a failing disk
+    ' would; bRefuse False lifts it.
+    Friend Shared Sub RefuseFolderCredits(ByVal oDAO As DataAccess, ByVal bRefuse As Boolean)
+        If bRefuse Then
+            oDAO.DoSearch("CREATE TRIGGER RefuseCredit BEFORE INSERT ON [Transaction] WHEN NEW.Cleared = 'X' AND NEW.Amount > 0 BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        Else
+            oDAO.DoSearch("DROP TRIGGER RefuseCredit")
+        End If
+    End Sub
+
     Private Shared Function NewDAO() As DataAccess
         Dim sCon As String = NewDataFile()
         Dim oDAO As New DataAccess(sCon)
@@ -41,6 +51,7 @@ Public Class DataFileTests
         Dim oDAO As New DataAccess(sCon)
         Assert.Equal(-1, oDAO.GetTransactionCount())
         Assert.Null(oDAO.GetTransactions(5, 0))
+        Assert.False(oDAO.UpdateTransaction(New List(Of String) From {"1"}, "C"))
         Assert.False(IO.File.Exists(sCon.Replace("DataSource=", "")))
         Assert.True(oDAO.CreateDatabase(sCon))
         Assert.False(oDAO.CreateDatabase(sCon))
@@ -79,6 +90,7 @@ Public Class DataFileTests
     <Fact>
     Public Sub UnbalancedListsUnclearedAndClearedBySign()
         Dim oDAO As DataAccess = NewDAO()
+        oDAO.InsertTransaction(0, "20261201", "Other", "", 1, "500", 8)
         oDAO.InsertTransaction(0, "20261202", "Pay", "", 1, "100", 7)
         oDAO.InsertTransaction(0, "20261201", "Shop", "", 1, "-30", 7, "C")
         oDAO.InsertTransaction(0, "20261203", "Old", "", 1, "-5", 7, "R")
@@ -87,9 +99,9 @@ Public Class DataFileTests
         Assert.Equal({"Shop"}, oDAO.getUnBalancedTransactions(7, True).Select(Function(r) r.getFieldAsString("PayTo")).ToArray())
         Dim lCredits As List(Of Record) = oDAO.getUnBalancedTransactions(7, False)
         Assert.Equal({"Pay", "Zero"}, lCredits.Select(Function(r) r.getFieldAsString("PayTo")).ToArray())
-        ' The running total counts every row up to that ident.
+        ' The running total counts every row of the account up to that ident.
         Assert.Equal(60D, CDec(lCredits(1).getFieldAsString("balance")))
-        Assert.True(oDAO.UpdateTransaction(New List(Of String) From {"-2100000000", "-2099999996"}, "C"))
+        Assert.True(oDAO.UpdateTransaction(New List(Of String) From {"-2099999999", "-2099999995"}, "C"))
         Assert.Equal(2, oDAO.DoSearch("SELECT * FROM [Transaction] WHERE Cleared='C' AND Amount >= 0").Rows.Count)
     End Sub
 

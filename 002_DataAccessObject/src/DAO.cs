@@ -1,6 +1,7 @@
 using log4net.Config;
 using System;
 using System.Data;
+using System.Data.Common;
 using System.Data.SqlServerCe;
 using System.Security.Cryptography;
 using System.Text;
@@ -19,7 +20,7 @@ namespace DataAccessObject
 
         public DAO(string sConnectString)
         {
-            logger = log4net.LogManager.GetLogger(Convert.ToString(this is DAO));
+            logger = log4net.LogManager.GetLogger(typeof(DAO));
             m_sConnectString = sConnectString;
         }
 
@@ -95,6 +96,9 @@ namespace DataAccessObject
             catch (Exception e)
             {
                 logger.Error("Exception in readNext: " + e.Message);
+                if (m_sqlReader != null)
+                    m_sqlReader.Close();
+                closeConnection();
                 return false;
             }
         }
@@ -117,14 +121,16 @@ namespace DataAccessObject
             catch (Exception e)
             {
                 logger.Error("Exception in getManyRecords: " + e.Message);
+                closeConnection();
             }
             return false;
         }
 
         /**
-         * Start a transaction
+         * Start a transaction. Its statements run on its own connection, which commit and
+         * rollback close.
          */
-        protected object startTransaction()
+        public object startTransaction()
         {
             con = getConnection();
             con.Open();
@@ -154,11 +160,12 @@ namespace DataAccessObject
         /**
          * Commit current transaction
          */
-        protected bool commitTransaction(object oTransaction)
+        public bool commitTransaction(object oTransaction)
         {
+            SqlCeTransaction trans = (SqlCeTransaction)oTransaction;
+            DbConnection transCon = trans.Connection;
             try
             {
-                SqlCeTransaction trans = (SqlCeTransaction)oTransaction;
                 trans.Commit();
                 return true;
             }
@@ -166,17 +173,22 @@ namespace DataAccessObject
             {
                 logger.Error("Exception in commitTransaction: " + e.Message);
             }
+            finally
+            {
+                transCon.Close();
+            }
             return false;
         }
 
         /**
          * Rollback current transaction
          */
-        protected bool rollbackTransaction(object oTransaction)
+        public bool rollbackTransaction(object oTransaction)
         {
+            SqlCeTransaction trans = (SqlCeTransaction)oTransaction;
+            DbConnection transCon = trans.Connection;
             try
             {
-                SqlCeTransaction trans = (SqlCeTransaction)oTransaction;
                 trans.Rollback();
                 return true;
             }
@@ -185,17 +197,24 @@ namespace DataAccessObject
                 logger.Error("Exception in rollbackTransaction: " + e.Message);
                 return false;
             }
+            finally
+            {
+                transCon.Close();
+            }
         }
 
         /**
-         * Executes a non-query sql statement
+         * Executes a non-query sql statement inside the given transaction, or alone without one
          */
         protected bool executeNonQuery(string sSql, object oTransaction)
         {
+            if (oTransaction == null)
+                return executeNonQuery(sSql);
             try
             {
                 int iRows;
-                using (SqlCeCommand cmd = new SqlCeCommand(sSql, con, (SqlCeTransaction)oTransaction))
+                SqlCeTransaction trans = (SqlCeTransaction)oTransaction;
+                using (SqlCeCommand cmd = new SqlCeCommand(sSql, (SqlCeConnection)trans.Connection, trans))
                     iRows = cmd.ExecuteNonQuery();
 
                 if (iRows >= 0)

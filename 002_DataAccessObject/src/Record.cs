@@ -13,7 +13,7 @@ namespace DataAccessObject
 
         public Record()
         {
-            logger = log4net.LogManager.GetLogger(Convert.ToString(this is Record));
+            logger = log4net.LogManager.GetLogger(typeof(Record));
             alFields = new Hashtable();
         }
 
