@@ -13,7 +13,7 @@ Partial Public Class frmMain
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Private logger As ILog = LogManager.GetLogger(CStr(TypeOf Me Is frmMain))
+    Private logger As ILog = LogManager.GetLogger(GetType(frmMain))
     Private oldRowIndex As Integer = 0
 
 

@@ -96,14 +96,14 @@ Public Class dlgAddAccount
         End If
     End Sub
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        ' Edit mode skips the duplicate check so the record's own name does not count as taken.
-        If Not m_bEditMode Then
+        ' In edit mode the record's own name does not count as taken.
+        If Not m_bEditMode OrElse txtShortDesc.Text.Trim.ToUpper <> m_roCurrentRec.getFieldAsString("ShortDesc").ToUpper Then
             If Taken(txtShortDesc.Text.Trim) Then
                 MessageBox.Show("Please select another short name!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 Return
             End If
         End If
-        If String.IsNullOrEmpty(txtShortDesc.Text) Then
+        If String.IsNullOrEmpty(txtShortDesc.Text.Trim) Then
             MessageBox.Show("Please enter a name for this account!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             Return
         End If

@@ -55,9 +55,10 @@ Public Class frmBalancePrint
   End Sub
 
   Private Sub PrintDocument1_PrintPage(sender As Object, e As Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-    Dim drawFont As New Drawing.Font("Courier New", 10, FontStyle.Regular, GraphicsUnit.Point)
-    ' Drawn as plain text on a single page, so the bold header is not printed.
-    e.Graphics.DrawString(rtbBalance.Text, drawFont, Brushes.Black, 0, 0)
+    Using drawFont As New Drawing.Font("Courier New", 10, FontStyle.Regular, GraphicsUnit.Point)
+      ' Drawn as plain text on a single page, so the bold header is not printed.
+      e.Graphics.DrawString(rtbBalance.Text, drawFont, Brushes.Black, 0, 0)
+    End Using
     e.HasMorePages = False
   End Sub
 

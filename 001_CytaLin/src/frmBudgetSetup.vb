@@ -154,6 +154,7 @@ Public Class frmBudgetSetup
                         MessageBox.Show("Unable to delete income source!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub
                     End If
+                    LoadIncomeSources()
                 End If
             End If
         End If
@@ -188,7 +189,8 @@ Public Class frmBudgetSetup
     End Sub
 
     Private Function ValidName(ByVal sName As String) As Boolean
-        If String.IsNullOrEmpty(sName) Then
+        ' A name is refused when empty or already used by a source of this account.
+        If String.IsNullOrEmpty(sName) OrElse m_htIncomeSources.ContainsKey(sName) Then
             Return False
         Else
 
@@ -302,22 +304,22 @@ Public Class frmBudgetSetup
             Exit Sub
         Else
             ' Empty text exits above. FormatAmount turns unparseable input into "", so after
-            ' LostFocus this Parse sees only formatted currency or nothing.
-            Dim dTotalAmount As Decimal = Decimal.Parse(txtSourceTotalAmount.Text.Replace("$", "").Replace(",", ""))
+            ' LostFocus this Parse sees only formatted currency or nothing. The Currency style
+            ' reads the culture's symbol and separators, and parentheses around a negative amount.
+            Dim dTotalAmount As Decimal = Decimal.Parse(txtSourceTotalAmount.Text, Globalization.NumberStyles.Currency)
 
             'convert the current
             Dim oLVItem As ListViewItem
             Dim dEnteredTotal As Decimal = 0
             For Each oLVItem In lvAllocations.Items
-                ' List amounts are stored formatted, e.g. "$1,250.00", so the symbol and
-                ' separators are stripped to get 1250.00.
-                dEnteredTotal += Decimal.Parse(oLVItem.SubItems(1).Text.Replace("$", "").Replace(",", ""))
+                ' List amounts are stored formatted, e.g. "$1,250.00", which reads as 1250.00.
+                dEnteredTotal += Decimal.Parse(oLVItem.SubItems(1).Text, Globalization.NumberStyles.Currency)
             Next
             txtAmountLeft.Text = FormatAmount(CStr(dTotalAmount - dEnteredTotal))
 
-            ' Save is enabled only when the formatted remainder reads exactly "$0.00". A negative
-            ' remainder (over-allocation) or any other currency format keeps it disabled.
-            If txtAmountLeft.Text = "$0.00" Then
+            ' Save is enabled only when nothing is left. A negative remainder (over-allocation)
+            ' keeps it disabled.
+            If dTotalAmount - dEnteredTotal = 0 Then
                 cmdSave.Enabled = True
             Else
                 cmdSave.Enabled = False
@@ -369,10 +371,12 @@ Public Class frmBudgetSetup
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        ' An edit replaces the source: the old record is deleted here and reinserted below. If the
-        ' insert fails, the deletion still stands.
+        ' An edit replaces the source: the old record is deleted here and reinserted below, in one
+        ' database transaction, so a failed insert leaves the old record in place.
+        Dim oTrans As Object = m_oDAO.startTransaction()
         If optExisting.Checked = True Then
-            If Not m_oDAO.deleteIncomeSource(m_iAccount, txtSourceName.Text) Then
+            If Not m_oDAO.deleteIncomeSource(m_iAccount, txtSourceName.Text, oTrans) Then
+                m_oDAO.rollbackTransaction(oTrans)
                 MessageBox.Show("Unable to delete existing source record!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
@@ -398,7 +402,8 @@ Public Class frmBudgetSetup
             lAllocations.Add(oAllocationRecord)
         Next
 
-        If Not m_oDAO.InsertIncomeSource(oSourceRecord, lAllocations) Then
+        If Not (m_oDAO.InsertIncomeSource(oSourceRecord, lAllocations, oTrans) AndAlso m_oDAO.commitTransaction(oTrans)) Then
+            m_oDAO.rollbackTransaction(oTrans)
             MessageBox.Show("Unable to create income source!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If

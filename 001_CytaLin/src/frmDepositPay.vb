@@ -271,8 +271,9 @@ Public Class frmDepositPay
         roSource = CType(lvIncomeSource.SelectedItems(0).Tag, Record)
         ' The deposit row and every folder transfer below carry the same szUID, so one deposit can
         ' be matched to its transfers. The deposit goes in with flag "N" and the transfers with
-        ' flag "X".
-        If m_oDAO.InsertTransaction(0, sDepDate, roSource.getFieldAsString("SourceName"), "", Integer.MaxValue, roSource.getFieldAsString("Amount"), m_iAccount, "N", szUID) Then
+        ' flag "X". All of them go in one database transaction.
+        Dim oTrans As Object = m_oDAO.startTransaction()
+        If m_oDAO.InsertTransaction(0, sDepDate, roSource.getFieldAsString("SourceName"), "", Integer.MaxValue, roSource.getFieldAsString("Amount"), m_iAccount, "N", szUID, oTrans) Then
             ' take the money out of the pay in box and put it into the right envelopes
             loAllocations = m_oDAO.getIncomeAllocations(m_iAccount, roSource.getFieldAsString("SourceName"))
             roEnvRecord = New Record()
@@ -285,15 +286,16 @@ Public Class frmDepositPay
             ' all of them went in.
             For Each roEnvRecord In loAllocations
                 ' see if one of these folders needs to transfer the money to another account
-                If Not m_oDAO.InsertTransaction(0, sDepDate, roSource.getFieldAsString("SourceName"), roEnvRecord.getFieldAsString("Note"), roEnvRecord.getFieldAsInt("Envelope"), roEnvRecord.getFieldAsString("Amount"), m_iAccount, "X", szUID) Then
+                If Not m_oDAO.InsertTransaction(0, sDepDate, roSource.getFieldAsString("SourceName"), roEnvRecord.getFieldAsString("Note"), roEnvRecord.getFieldAsInt("Envelope"), roEnvRecord.getFieldAsString("Amount"), m_iAccount, "X", szUID, oTrans) Then
                     bSuccess = False ' something didn't work here
                 End If
 
             Next
 
-            ' On failure the deposit row is already stored and the form stays open. Pressing
-            ' Deposit again inserts a new deposit under a new GUID.
-            If Not bSuccess Then
+            ' On failure the deposit row and its transfers are rolled back and the form stays open.
+            ' Pressing Deposit again inserts a new deposit under a new GUID.
+            If Not (bSuccess AndAlso m_oDAO.commitTransaction(oTrans)) Then
+                m_oDAO.rollbackTransaction(oTrans)
                 MessageBox.Show("Unable to insert one or more folder transfers!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             Else
@@ -301,6 +303,7 @@ Public Class frmDepositPay
             End If
 
         Else
+            m_oDAO.rollbackTransaction(oTrans)
             MessageBox.Show("Unable to insert deposit transaction!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If

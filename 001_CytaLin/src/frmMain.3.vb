@@ -353,10 +353,13 @@ Partial Public Class frmMain
                 LoadAccounts()
                 LoadEnvelopes()
 
-                lvEnvelopes.Items(iItem).Selected = True
-                Dim lviItem As ListViewItem = lvEnvelopes.Items(lvEnvelopes.SelectedIndices(0))
+                ' An account with no folders has none to reselect.
+                If lvEnvelopes.Items.Count > 0 Then
+                    lvEnvelopes.Items(iItem).Selected = True
+                    Dim lviItem As ListViewItem = lvEnvelopes.Items(lvEnvelopes.SelectedIndices(0))
 
-                ClickEnvelope(lviItem)
+                    ClickEnvelope(lviItem)
+                End If
             Else
                 MessageBox.Show("Unable to delete transaction!", "ERROR", _
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -367,6 +370,8 @@ Partial Public Class frmMain
 
     Private Sub lvEnvelopes_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvEnvelopes.DragDrop
         Try
+            ' Only a folder dragged from this list starts a transfer; an account drags an Integer.
+            If Not e.Data.GetDataPresent("System.Windows.Forms.ListViewItem", False) Then Exit Sub
             Dim iMoveEnvIdx As Integer = lvEnvelopes.SelectedIndices(0)
 
             If lvEnvelopes.SelectedItems.Count = 0 Then Exit Sub
@@ -603,6 +608,11 @@ Partial Public Class frmMain
 #Region "Wizard"
 
     Private Sub DepositWizardClick()
+        If lvAccounts.SelectedItems.Count < 1 Then
+            MessageBox.Show("No account selected!", "ERROR", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         Dim oLVItem As ListViewItem = lvAccounts.Items(lvAccounts.SelectedIndices(0))
         Dim oAcct As DataAccessObject.Record = oLVItem.Tag
         With frmBudgetSetup
@@ -622,6 +632,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub DepositPaycheckClick()
+        If lvAccounts.SelectedItems.Count < 1 Then
+            MessageBox.Show("No account selected!", "ERROR", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         With frmDepositPay
             .DAO = m_DAO
             Dim oLVItem As ListViewItem = lvAccounts.Items(lvAccounts.SelectedIndices(0))
@@ -644,9 +659,12 @@ Partial Public Class frmMain
             LoadAccounts()
             LoadEnvelopes()
 
-            lvEnvelopes.Items(iItem).Selected = True
-            Dim lviItem As ListViewItem = lvEnvelopes.Items(lvEnvelopes.SelectedIndices(0))
-            ClickEnvelope(lviItem)
+            ' An account with no folders has none to reselect.
+            If lvEnvelopes.Items.Count > 0 Then
+                lvEnvelopes.Items(iItem).Selected = True
+                Dim lviItem As ListViewItem = lvEnvelopes.Items(lvEnvelopes.SelectedIndices(0))
+                ClickEnvelope(lviItem)
+            End If
 
             tcBottom.SelectedTab = tpEnvHistory
 

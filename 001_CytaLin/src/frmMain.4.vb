@@ -107,7 +107,7 @@ Partial Public Class frmMain
         ' gives "2.00".
         For iCount = 0 To 10000
             Dim iRand As Integer
-            iRand = rand.Next(0, (iIndex - 1))
+            iRand = rand.Next(0, iIndex)
             Dim envRec As DataAccessObject.Record = lEnvs.Item(iRand)
             iIdent = envRec.getFieldAsInt("ident")
             Dim sAmt As String
@@ -444,9 +444,12 @@ Partial Public Class frmMain
             sTrnsIn = sTrnsIn.Substring(0, 100)
         End If
 
-        If m_DAO.InsertTransaction(0, Format(Now, "yyyyMMdd"), roTo.getFieldAsString("sName"), sTrns, roFrom.getFieldAsInt("ident"), "-" + roFrom.getFieldAsString("balance"), roFrom.getFieldAsInt("iAccountIdent"), "X", "") Then
-            m_DAO.InsertTransaction(0, Format(Now, "yyyyMMdd"), "", sTrnsIn, roTo.getFieldAsInt("ident"), roFrom.getFieldAsString("balance"), roFrom.getFieldAsInt("iAccountIdent"), "X", "")
-        Else
+        ' Both rows go in one database transaction: unless both are stored, neither is.
+        Dim oTrans As Object = m_DAO.startTransaction()
+        If Not (m_DAO.InsertTransaction(0, Format(Now, "yyyyMMdd"), roTo.getFieldAsString("sName"), sTrns, roFrom.getFieldAsInt("ident"), CStr(-Decimal.Parse(roFrom.getFieldAsString("balance"))), roFrom.getFieldAsInt("iAccountIdent"), "X", "", oTrans) _
+            AndAlso m_DAO.InsertTransaction(0, Format(Now, "yyyyMMdd"), "", sTrnsIn, roTo.getFieldAsInt("ident"), roFrom.getFieldAsString("balance"), roFrom.getFieldAsInt("iAccountIdent"), "X", "", oTrans) _
+            AndAlso m_DAO.commitTransaction(oTrans)) Then
+            m_DAO.rollbackTransaction(oTrans)
             MessageBox.Show("Unable to transfer funds!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End If

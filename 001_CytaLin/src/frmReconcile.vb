@@ -168,9 +168,9 @@ Public Class frmReconcile
         If String.IsNullOrEmpty(txtStatementBalance.Text) Then
             Exit Sub
         End If
-        ' The box holds text already formatted as currency, so the "$" and "," are stripped before
-        ' parsing.
-        decSB = Decimal.Parse(txtStatementBalance.Text.Replace("$", "").Replace(",", ""))
+        ' The box holds text already formatted as currency, so it is read in the Currency style,
+        ' which takes the "$", the "," and the parentheses around a negative balance.
+        decSB = Decimal.Parse(txtStatementBalance.Text, Globalization.NumberStyles.Currency)
 
         ' The statement balance is adjusted by the outstanding items and then compared with the
         ' account balance. For example, with an account balance of 1000, a statement balance of

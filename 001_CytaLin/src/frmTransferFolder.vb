@@ -111,12 +111,14 @@ Public Class frmTransferFolder
 
         ' The withdrawal goes in first, as a negative amount against the source folder; the
         ' deposit is inserted only when that call returns True. "$1,250.00" is sent as "-1250.00".
-        If m_oDAO.InsertTransaction(0, Format(dtpTransferDate.Value, "yyyyMMdd"), m_roTo.getFieldAsString("sName"), _
-                                    sTo, m_roFrom.getFieldAsInt("ident"), "-" & txtTransfAmount.Text.Replace("$", "").Replace(",", ""), m_iAccount, "X", "") Then
-
-            m_oDAO.InsertTransaction(0, Format(dtpTransferDate.Value, "yyyyMMdd"), "", _
-                                    sFrom, m_roTo.getFieldAsInt("ident"), txtTransfAmount.Text.Replace("$", "").Replace(",", ""), m_iAccount, "X", "")
-        Else
+        ' Both rows go in one database transaction: unless both are stored, neither is.
+        Dim oTrans As Object = m_oDAO.startTransaction()
+        If Not (m_oDAO.InsertTransaction(0, Format(dtpTransferDate.Value, "yyyyMMdd"), m_roTo.getFieldAsString("sName"), _
+                                    sTo, m_roFrom.getFieldAsInt("ident"), "-" & txtTransfAmount.Text.Replace("$", "").Replace(",", ""), m_iAccount, "X", "", oTrans) _
+            AndAlso m_oDAO.InsertTransaction(0, Format(dtpTransferDate.Value, "yyyyMMdd"), "", _
+                                    sFrom, m_roTo.getFieldAsInt("ident"), txtTransfAmount.Text.Replace("$", "").Replace(",", ""), m_iAccount, "X", "", oTrans) _
+            AndAlso m_oDAO.commitTransaction(oTrans)) Then
+            m_oDAO.rollbackTransaction(oTrans)
             MessageBox.Show("Unable to transfer funds!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End If

@@ -87,6 +87,23 @@ Public Class AccountFolderTests
         End Using
         Assert.Equal({"Please select another short name!", "Please enter a name for this account!"}, seen.Skip(1).ToArray())
         Assert.Equal(1, main.lvAccounts.Items.Count)
+
+        ' An edit may keep its own name, but not take another account's.
+        DAO(main).AddAccount("Savings", AccountTypes.SAVINGS, "", "", "")
+        CallPrivate(main, "ReloadEverything")
+        main.lvAccounts.Items(1).Selected = True
+        Using a = Answer(Sub(f)
+                             Dim d As dlgAddAccount = CType(f, dlgAddAccount)
+                             d.txtShortDesc.Text = " checking "
+                             Click(d, "OK_Button_Click")
+                             d.txtShortDesc.Text = "SAVINGS"
+                             Click(d, "OK_Button_Click")
+                         End Sub, Reply(DialogResult.OK))
+            Click(main, "tsbEditAccount_Click")
+            seen = a.Seen
+        End Using
+        Assert.Equal("Please select another short name!", seen(1))
+        Assert.Equal({"Checking", "SAVINGS"}, DAO(main).GetAccounts().Select(Function(r) r.getFieldAsString("ShortDesc")).ToArray())
         main.Close()
     End Sub
 
@@ -121,15 +138,34 @@ Public Class AccountFolderTests
         main.Close()
     End Sub
 
+    ' Picks the first folder offered in frmChooseTransfer and transfers to it.
+    Private Shared Function ChooseFirstFolder() As Action(Of Form)
+        Return Sub(f)
+                   Dim c As frmChooseTransfer = CType(f, frmChooseTransfer)
+                   c.lvEnvToTransfer.Items(0).Selected = True
+                   Click(c, "cmdTransfer_Click")
+               End Sub
+    End Function
+
     <Fact>
     Public Sub DeleteFoldersWithAndWithoutABalance()
-        Dim main As frmMain = StartWithFolders("Food", "Rent", "Fun")
+        Dim main As frmMain = StartWithFolders("Food", "Rent", "Fun", "Debt")
+        DAO(main).InsertTransaction(0, "20261202", "Loan", "", FIRST_FOLDER + 3, "-5", ACCOUNT)
+        CallPrivate(main, "ReloadEverything")
         ' Fun has no balance: it goes at once.
         main.lvEnvelopes.Items(2).Selected = True
         Using a = Answer(Reply(DialogResult.Yes))
             Click(main, "DeleteEnvelopeToolStripMenuItem_Click")
         End Using
+        Assert.Equal(3, main.lvEnvelopes.Items.Count)
+
+        ' Debt's -5.00 goes to Food, which then holds 95.00.
+        main.lvEnvelopes.Items(2).Selected = True
+        Using a = Answer(Reply(DialogResult.Yes), ChooseFirstFolder())
+            Click(main, "DeleteEnvelopeToolStripMenuItem_Click")
+        End Using
         Assert.Equal(2, main.lvEnvelopes.Items.Count)
+        Assert.Equal("$95.00", main.lvEnvelopes.Items(0).SubItems(1).Text)
 
         ' Rent holds 0.40, under a dollar: Cancel in frmChooseTransfer keeps it.
         DAO(main).InsertTransaction(0, "20261202", "Coins", "", FIRST_FOLDER + 1, "0.40", ACCOUNT)
@@ -140,20 +176,25 @@ Public Class AccountFolderTests
         End Using
         Assert.Equal(2, main.lvEnvelopes.Items.Count)
 
+        ' A refused credit to Rent takes the debit back and keeps Food.
+        DataFileTests.RefuseFolderCredits(DAO(main), True)
+        main.lvEnvelopes.Items(0).Selected = True
+        Using a = Answer(Reply(DialogResult.Yes), ChooseFirstFolder(), Reply(DialogResult.OK), Reply(DialogResult.OK))
+            Click(main, "DeleteEnvelopeToolStripMenuItem_Click")
+        End Using
+        DataFileTests.RefuseFolderCredits(DAO(main), False)
+        Assert.Equal("$95.00", main.lvEnvelopes.Items(0).SubItems(1).Text)
+
         ' Transferring to Rent moves the balance in two "X" rows, then Food goes.
         main.lvEnvelopes.Items(0).Selected = True
-        Using a = Answer(Reply(DialogResult.Yes), Sub(f)
-                                                      Dim c As frmChooseTransfer = CType(f, frmChooseTransfer)
-                                                      c.lvEnvToTransfer.Items(0).Selected = True
-                                                      Click(c, "cmdTransfer_Click")
-                                                  End Sub)
+        Using a = Answer(Reply(DialogResult.Yes), ChooseFirstFolder())
             Click(main, "DeleteEnvelopeToolStripMenuItem_Click")
         End Using
         Assert.Equal(1, main.lvEnvelopes.Items.Count)
         Assert.Equal("Rent", main.lvEnvelopes.Items(0).Text)
-        Assert.Equal("$100.40", main.lvEnvelopes.Items(0).SubItems(1).Text)
+        Assert.Equal("$95.40", main.lvEnvelopes.Items(0).SubItems(1).Text)
         Dim dtX As DataTable = DAO(main).DoSearch("SELECT Amount FROM [Transaction] WHERE Cleared='X' ORDER BY Amount")
-        Assert.Equal({-100D, 100D}, dtX.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
+        Assert.Equal({-95D, -5D, 5D, 95D}, dtX.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
         main.Close()
     End Sub
 

@@ -73,6 +73,8 @@ Public Class IncomeTests
     Public Sub AllocationsCannotPassTheTotal()
         Dim main As frmMain = AccountFolderTests.StartWithFolders("Food", "Rent")
         Dim seen As List(Of String) = Nothing
+        Dim sNegative As String = ""
+        Dim bSaveNegative As Boolean = False
         Using a = Answer(Sub(f)
                              Dim b As frmBudgetSetup = CType(f, frmBudgetSetup)
                              b.optCreate.Checked = True
@@ -83,6 +85,16 @@ Public Class IncomeTests
                              Allocate(b, "Food", "$50.00")
                              Allocate(b, "Rent", "$1.00")
                              Click(b, "cmdCancel_Click")
+                             ' A negative total shows in parentheses and can be allocated in full.
+                             b.optCreate.Checked = True
+                             b.txtIncomeSource.Text = "Refund"
+                             Click(b, "cmdContinue_Click")
+                             b.txtSourceTotalAmount.Text = "-50"
+                             CallPrivate(b, "txtSourceTotalAmount_LostFocus", b, EventArgs.Empty)
+                             sNegative = b.txtSourceTotalAmount.Text
+                             Allocate(b, "Food", "-50")
+                             bSaveNegative = b.cmdSave.Enabled
+                             Click(b, "cmdCancel_Click")
                              Click(b, "cmdClose_Click")
                          End Sub, Reply(DialogResult.OK), Reply(DialogResult.OK))
             Click(main, "tslbDepositWizard_Click")
@@ -90,6 +102,8 @@ Public Class IncomeTests
         End Using
         Assert.StartsWith("You cannot allocate a greater amount than is left", seen(1))
         Assert.StartsWith("No more funds left to allocate!", seen(2))
+        Assert.Equal("($50.00)", sNegative)
+        Assert.True(bSaveNegative)
         Assert.Empty(AccountFolderTests.DAO(main).getIncomeSources(ACCOUNT))
         main.Close()
     End Sub
@@ -100,8 +114,13 @@ Public Class IncomeTests
         Dim oDAO As DataAccess = AccountFolderTests.DAO(main)
         AddSalary(oDAO)
         Dim sLeft As String = ""
+        Dim seen As List(Of String) = Nothing
         Using a = Answer(Sub(f)
                              Dim b As frmBudgetSetup = CType(f, frmBudgetSetup)
+                             ' A second source named Salary is refused.
+                             b.optCreate.Checked = True
+                             b.txtIncomeSource.Text = "Salary"
+                             Click(b, "cmdContinue_Click")
                              ' Edit: Rent's 400.00 goes back to the fields and 300.00 of it to Food.
                              b.optExisting.Checked = True
                              b.cmbIncomeSources.SelectedItem = "Salary"
@@ -115,28 +134,53 @@ Public Class IncomeTests
                              Allocate(b, "Fun", sLeft)
                              Click(b, "cmdSave_Click")
                              Click(b, "cmdClose_Click")
-                         End Sub, Sub(f)
-                                      Dim d As dlgAddEnvelope = CType(f, dlgAddEnvelope)
-                                      d.txtNewEnvelopeName.Text = "Fun"
-                                      Click(d, "OK_Button_Click")
-                                  End Sub, Reply(DialogResult.OK))
+                         End Sub, Reply(DialogResult.OK), Sub(f)
+                                                              Dim d As dlgAddEnvelope = CType(f, dlgAddEnvelope)
+                                                              d.txtNewEnvelopeName.Text = "Fun"
+                                                              Click(d, "OK_Button_Click")
+                                                          End Sub, Reply(DialogResult.OK))
             Click(main, "tslbDepositWizard_Click")
+            seen = a.Seen
         End Using
+        Assert.StartsWith("An income source with the given name already exists!", seen(1))
         Assert.Equal("$300.00", sLeft)
         Assert.Equal(3, main.lvEnvelopes.Items.Count)
         Assert.Equal({"Food:600", "Fun:300", "Rent:100"}, oDAO.getIncomeAllocations(ACCOUNT, "Salary").Select(Function(r) r.getFieldAsString("EnvName") & ":" & CDec(r.getFieldAsString("Amount"))).OrderBy(Function(s) s).ToArray())
 
+        Dim iSourcesLeft As Integer = -1
         Using a = Answer(Sub(f)
                              Dim b As frmBudgetSetup = CType(f, frmBudgetSetup)
                              b.optDelete.Checked = True
                              b.cmbIncomeSources.SelectedItem = "Salary"
                              Click(b, "cmdContinue_Click")
+                             iSourcesLeft = b.cmbIncomeSources.Items.Count
                              Click(b, "cmdClose_Click")
                          End Sub, Reply(DialogResult.Yes))
             Click(main, "tslbDepositWizard_Click")
         End Using
+        Assert.Equal(0, iSourcesLeft)
         Assert.Empty(oDAO.getIncomeSources(ACCOUNT))
         Assert.Empty(oDAO.getIncomeAllocations(ACCOUNT, "Salary"))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SetupAndDepositNeedOnlyAnAccount()
+        Dim main As frmMain = StartTests.StartMain(StartTests.NewFile())
+        Dim seen As List(Of String) = Nothing
+        Using a = Answer(Reply(DialogResult.OK), Reply(DialogResult.OK))
+            Click(main, "tslbDepositWizard_Click")
+            Click(main, "tsbDepositPaycheck_Click")
+            seen = a.Seen
+        End Using
+        Assert.Equal({"No account selected!", "No account selected!"}, seen.ToArray())
+        ' An account with no folders: Deposit opens and cancels.
+        AccountFolderTests.DAO(main).AddAccount("Checking", AccountTypes.CHECKING, "", "", "")
+        CallPrivate(main, "ReloadEverything")
+        Using a = Answer(Sub(f) Click(f, "cmdCancel_Click"))
+            Click(main, "tsbDepositPaycheck_Click")
+        End Using
+        Assert.Same(main.tpEnvHistory, main.tcBottom.SelectedTab)
         main.Close()
     End Sub
 
@@ -147,14 +191,22 @@ Public Class IncomeTests
         AddSalary(oDAO)
         CallPrivate(main, "ReloadEverything")
         Dim iPreview As Integer = 0
+        Dim seen As List(Of String) = Nothing
         Using a = Answer(Sub(f)
                              Dim d As frmDepositPay = CType(f, frmDepositPay)
                              d.lvIncomeSource.Items(0).Selected = True
                              iPreview = d.lvPreview.Items.Count
+                             ' A refused folder transfer takes the whole deposit back, so the
+                             ' second press deposits once.
+                             DataFileTests.RefuseFolderCredits(oDAO, True)
                              Click(d, "cmdDeposit_Click")
-                         End Sub)
+                             DataFileTests.RefuseFolderCredits(oDAO, False)
+                             Click(d, "cmdDeposit_Click")
+                         End Sub, Reply(DialogResult.OK))
             Click(main, "tsbDepositPaycheck_Click")
+            seen = a.Seen
         End Using
+        Assert.Equal("Unable to insert one or more folder transfers!", seen(1))
         Assert.Equal(2, iPreview)
         Assert.Equal("$700.00", main.lvEnvelopes.Items(0).SubItems(1).Text)
         Assert.Equal("$400.00", main.lvEnvelopes.Items(1).SubItems(1).Text)

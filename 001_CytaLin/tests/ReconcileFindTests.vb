@@ -51,10 +51,15 @@ Public Class ReconcileFindTests
     Public Sub ReconcileSavesClearedAndResetsUnticked()
         Dim main As frmMain = StartWithRegister()
         Dim sButton As String = ""
+        Dim sNegative As String = ""
         Using a = Answer(Sub(f)
                              Dim r As frmReconcile = CType(f, frmReconcile)
                              r.lvDebits.Items(0).Checked = True
                              r.lvDebits.Items(1).Checked = False
+                             ' A negative statement balance shows in parentheses: 50 - ((-70 - 20) + 100).
+                             r.txtStatementBalance.Text = "-70"
+                             CallPrivate(r, "txtStatementBalance_LostFocus", r, EventArgs.Empty)
+                             sNegative = r.txtDifference.Text
                              r.txtStatementBalance.Text = "70"
                              CallPrivate(r, "txtStatementBalance_LostFocus", r, EventArgs.Empty)
                              sButton = r.cmdBalance.Text
@@ -62,6 +67,7 @@ Public Class ReconcileFindTests
                          End Sub)
             Click(main, "tsbBalance_Click")
         End Using
+        Assert.Equal("$40.00", sNegative)
         Assert.Equal("Save", sButton)
         Assert.Equal("N,C,N", Statuses(main))
         main.Close()

@@ -92,6 +92,19 @@ Public Class TransactionTests
     Public Sub DragFolderOntoAnotherTransfers()
         Dim main As frmMain = AccountFolderTests.StartWithFolders("Food", "Rent")
         Dim seen As List(Of String) = Nothing
+        ' A refused credit to Rent takes the debit from Food back.
+        DataFileTests.RefuseFolderCredits(AccountFolderTests.DAO(main), True)
+        Using a = Answer(Sub(f)
+                             Dim t As frmTransferFolder = CType(f, frmTransferFolder)
+                             t.txtTransfAmount.Text = "$30.00"
+                             Click(t, "cmdTransfer_Click")
+                         End Sub, Reply(DialogResult.OK))
+            DropFolder(main, 0, 1)
+            seen = a.Seen
+        End Using
+        DataFileTests.RefuseFolderCredits(AccountFolderTests.DAO(main), False)
+        Assert.Equal("Unable to transfer funds!", seen(1))
+        Assert.Equal("$100.00", main.lvEnvelopes.Items(0).SubItems(1).Text)
         Using a = Answer(Sub(f)
                              Dim t As frmTransferFolder = CType(f, frmTransferFolder)
                              t.txtTransfAmount.Text = "$150.00"
