@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports CytaLin.My
 Imports DataAccessObject
 
-' Jobs 7 and 8: accounts and folders in the main window.
+' Accounts and folders in the main window.
 Public Class AccountFolderTests
 
     Friend Const ACCOUNT As Integer = -2100000000

@@ -1,4 +1,4 @@
-' Job 15: the balance card, printed on the stand-in printer (CUPS with cups-pdf, see README).
+' The balance card, printed on the stand-in printer (CUPS with cups-pdf, see README).
 Public Class BalanceCardTests
 
     Private Shared Function PdfText(ByVal sPdf As String) As String

@@ -7,7 +7,7 @@ Public Class DataFileTests
         Return "DataSource=" & sPath
     End Function
 
-    ' Job 1 and 4: a new data file is made as frmMain.OpenFile makes it.
+    ' A new data file is made as frmMain.OpenFile makes it.
     <Fact>
     Public Sub NewDataFileHoldsFourTablesAndSeedsIdents()
         Dim sCon As String = NewDataFile()
@@ -44,7 +44,7 @@ Public Class DataFileTests
         Return oDAO
     End Function
 
-    ' Job 17: the rules of DataAccess's SQL, as the stand-in runs it.
+    ' The rules of DataAccess's SQL, as the stand-in runs it.
     <Fact>
     Public Sub MissingOrExistingFilesAreRefused()
         Dim sCon As String = NewDataFile()

@@ -1,6 +1,6 @@
 Imports CytaLin.My
 
-' Jobs 4 to 6: the data file, through frmChooseFile and the File menu.
+' The data file, through frmChooseFile and the File menu.
 Public Class FileMenuTests
 
     Private Shared Function TempPath() As String

@@ -1,6 +1,6 @@
 Imports DataAccessObject
 
-' Jobs 11 and 12: income sources and their deposit.
+' Income sources and their deposit.
 Public Class IncomeTests
 
     Private Const ACCOUNT As Integer = AccountFolderTests.ACCOUNT

@@ -1,7 +1,7 @@
 Imports CytaLin.My
 Imports CytaLin.TransactionsForEnvTableAdapters
 
-' Jobs 1 to 3, 16 and 18: licence and trial, the Help menu, the table adapter.
+' Licence and trial, the Help menu, the table adapter.
 Public Class LicenceHelpTests
 
     Private Shared ReadOnly KEY_FILE As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MFDat.mfk")

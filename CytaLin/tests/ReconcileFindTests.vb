@@ -1,6 +1,6 @@
 Imports DataAccessObject
 
-' Jobs 13 and 14: reconcile and find.
+' Reconcile and find.
 Public Class ReconcileFindTests
 
     Private Const ACCOUNT As Integer = AccountFolderTests.ACCOUNT

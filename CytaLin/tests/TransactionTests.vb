@@ -1,6 +1,6 @@
 Imports DataAccessObject
 
-' Jobs 9 and 10: transactions in the register and transfers between folders.
+' Transactions in the register and transfers between folders.
 Public Class TransactionTests
 
     Private Const ACCOUNT As Integer = AccountFolderTests.ACCOUNT
