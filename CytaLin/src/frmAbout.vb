@@ -4,7 +4,7 @@ Option Infer Off
 
 Public Class frmAbout
   Private m_sRegWho As String
-  Private r As Boolean = False
+  Private m_bRegistered As Boolean = False
   Public Property sRegWho As String
     Get
       Return m_sRegWho
@@ -15,15 +15,15 @@ Public Class frmAbout
     End Set
   End Property
 
-  Public Property ru As Boolean
+  Public Property Registered As Boolean
     Get
-      Return r
+      Return m_bRegistered
     End Get
     Set(Value As Boolean)
       ' Setting this rewrites lblReg's text and color. Until it is set, the label keeps its
       ' designer text.
-      r = Value
-      If r Then
+      m_bRegistered = Value
+      If m_bRegistered Then
         lblReg.ForeColor = Color.Black
         lblReg.Text = "Registered To:"
       Else

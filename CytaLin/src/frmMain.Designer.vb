@@ -85,7 +85,7 @@ Partial Class frmMain
         Me.cMenuAccounts = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.AddAccountToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.lvEnvelopes = New System.Windows.Forms.ListView()
-        Me.iIFoldersSmall = New System.Windows.Forms.ImageList(Me.components)
+        Me.ilFoldersSmall = New System.Windows.Forms.ImageList(Me.components)
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.LinkLabel2 = New System.Windows.Forms.LinkLabel()
         Me.LinkLabel1 = New System.Windows.Forms.LinkLabel()
@@ -754,17 +754,17 @@ Partial Class frmMain
         Me.lvEnvelopes.Location = New System.Drawing.Point(267, 3)
         Me.lvEnvelopes.Name = "lvEnvelopes"
         Me.lvEnvelopes.Size = New System.Drawing.Size(693, 203)
-        Me.lvEnvelopes.SmallImageList = Me.iIFoldersSmall
+        Me.lvEnvelopes.SmallImageList = Me.ilFoldersSmall
         Me.lvEnvelopes.TabIndex = 10
         Me.lvEnvelopes.TileSize = New System.Drawing.Size(200, 80)
         Me.lvEnvelopes.UseCompatibleStateImageBehavior = False
         '
-        'iIFoldersSmall
+        'ilFoldersSmall
         '
-        Me.iIFoldersSmall.ImageStream = CType(resources.GetObject("iIFoldersSmall.ImageStream"), System.Windows.Forms.ImageListStreamer)
-        Me.iIFoldersSmall.TransparentColor = System.Drawing.Color.Transparent
-        Me.iIFoldersSmall.Images.SetKeyName(0, "Crystal_Clear_filesystem_folder_grey.png")
-        Me.iIFoldersSmall.Images.SetKeyName(1, "Crystal_Clear_filesystem_folder_grey_open.png")
+        Me.ilFoldersSmall.ImageStream = CType(resources.GetObject("ilFoldersSmall.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ilFoldersSmall.TransparentColor = System.Drawing.Color.Transparent
+        Me.ilFoldersSmall.Images.SetKeyName(0, "Crystal_Clear_filesystem_folder_grey.png")
+        Me.ilFoldersSmall.Images.SetKeyName(1, "Crystal_Clear_filesystem_folder_grey_open.png")
         '
         'GroupBox1
         '

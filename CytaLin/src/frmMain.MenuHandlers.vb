@@ -99,7 +99,7 @@ Partial Public Class frmMain
 
         lEnvs = m_DAO.GetEnvelopes(-2100000000)
 
-        iIndex = CInt(lEnvs.Count)
+        iIndex = lEnvs.Count
         iTransCount = 0
         iCount = 0
         bNeg = False
@@ -264,7 +264,7 @@ Partial Public Class frmMain
     'Show additional info about the software
     Private Sub AboutToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem2.Click
         ' Passes the registration state and owner to the About box.
-        frmAbout.ru = m_bIsReg
+        frmAbout.Registered = m_bIsReg
         frmAbout.sRegWho = m_bRegToWho
         frmAbout.ShowDialog()
     End Sub

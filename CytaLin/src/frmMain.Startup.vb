@@ -128,20 +128,14 @@ Partial Public Class frmMain
         tmrStartup.Stop()
 
         Dim sFileToOpen As String = ""
-        Dim bCreate As Boolean
-
-        Dim frmCF1 As frmChooseFile = New frmChooseFile()
-
 
         If (My.Settings.OpenLastFile = True) Then
             ' LastFile is stored with its "DataSource=" prefix, so it can go straight to OpenFile.
             sFileToOpen = My.Settings.LastFile
         Else
             'open default
-            bCreate = False
             If (My.Settings.OpenLastFile = True) Then
                 sFileToOpen = My.Settings.CytaLinConnectionString
-                bCreate = False
             Else
                 'show open/create file box
                 frmChooseFile.ShowDialog()
@@ -236,10 +230,6 @@ Partial Public Class frmMain
     ''' name pushes the others down and RecentFile6 drops off.
     ''' </summary>
     Private Sub StashRecent(ByVal sDatabase As String)
-        Dim iTmp As Integer
-        Dim sTmp As String = ""
-        Dim sTmp2 As String = ""
-
         sDatabase = sDatabase.ToUpper
         If My.Settings.RecentFile1 = sDatabase Or My.Settings.RecentFile2 = sDatabase Or _
             My.Settings.RecentFile3 = sDatabase Or My.Settings.RecentFile4 = sDatabase Or _
@@ -281,7 +271,7 @@ Partial Public Class frmMain
         lvEnvelopes.Columns.Add("Folder", lvEnvelopes.Width \ 2)
         lvEnvelopes.Columns.Add("Balance", lvEnvelopes.Width \ 2)
         m_htEnv.Clear()
-        Dim rEnv As New Record
+        Dim rEnv As Record
         For Each rEnv In m_lEnv
             lvItem = New ListViewItem()
             lvItem.Name = rEnv.getFieldAsString("sName")
@@ -302,7 +292,7 @@ Partial Public Class frmMain
     Private Sub LoadAccounts()
         Dim lAccounts As List(Of Record) = m_DAO.GetAccounts()
         Dim lvItem As ListViewItem
-        Dim rAcct As New Record
+        Dim rAcct As Record
 
         lvAccounts.Items.Clear()
         For Each rAcct In lAccounts
@@ -366,7 +356,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lvEnvelopes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvEnvelopes.Click
-        Dim lvItem As New ListViewItem
+        Dim lvItem As ListViewItem
 
         ' All icons are reset first so that only the clicked folder gets image 1 in ClickEnvelope.
         For Each lvItem In lvEnvelopes.Items
@@ -375,10 +365,7 @@ Partial Public Class frmMain
         lvItem = lvEnvelopes.Items(lvEnvelopes.SelectedIndices(0))
         ClickEnvelope(lvItem)
         tcBottom.SelectedTab = tpEnvHistory
-        Dim iTmp As Short
-
-        iTmp = lvEnvelopes.SelectedIndices(0)
-        cbEnvelopes.SelectedIndex = iTmp
+        cbEnvelopes.SelectedIndex = lvEnvelopes.SelectedIndices(0)
     End Sub
 
     Private Sub ClickEnvelope(ByVal lvItem As ListViewItem)
@@ -403,7 +390,6 @@ Partial Public Class frmMain
             dgvEnvHistory.Columns("CheckNum").HeaderText = "Chk #"
             dgvEnvHistory.Columns("PayTo").HeaderText = "To"
             DoEnvHistoryBalance()
-            dgvEnvHistory.Columns("ident").Visible = False
             m_bsEnvHistoryBinding.Position = dgvEnvHistory.RowCount - 1  'move to the end
 
         Catch ex As Exception

@@ -73,7 +73,6 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        Dim sSelectedEnvelope As String = cbEnvelopes.Items(cbEnvelopes.SelectedIndex).ToString
         ' The date is stored as a yyyyMMdd string, and the folder ident is looked up in m_htEnv by
         ' the folder name shown in the combo box. CInt on the check number relies on
         ' FieldsAreFilledIn having put "0" into a blank box.
@@ -210,7 +209,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub lvAccounts_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvAccounts.SelectedIndexChanged
         Try
-            Dim lviItem As New ListViewItem
+            Dim lviItem As ListViewItem
             ' Every account first gets icon 0, so only the selected account keeps icon 1.
             For Each lviItem In lvAccounts.Items
                 lviItem.ImageIndex = 0
@@ -318,7 +317,7 @@ Partial Public Class frmMain
         End If
 
         'show dialog asking if they are sure
-        Dim oRow As DataGridViewTextBoxCell = dgvTransactions.SelectedRows(0).Cells("ident")
+        Dim oIdent As DataGridViewTextBoxCell = dgvTransactions.SelectedRows(0).Cells("ident")
 
         Dim oAmt As DataGridViewTextBoxCell = dgvTransactions.SelectedRows(0).Cells("Amount")
         Dim oDate As DataGridViewTextBoxCell = dgvTransactions.SelectedRows(0).Cells("Date")
@@ -338,7 +337,7 @@ Partial Public Class frmMain
                            MessageBoxButtons.YesNo, _
                            MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             ' The row is deleted by its ident, which is kept in a hidden column.
-            If m_DAO.DeleteTransaction(oRow.Value) Then
+            If m_DAO.DeleteTransaction(oIdent.Value) Then
                 'commit changes
                 dgvTransactions.EndEdit()
                 dgvTransactions.Refresh()
@@ -379,13 +378,13 @@ Partial Public Class frmMain
             ' Point where the drag and drop happened
             Dim p As Point = lvEnvelopes.PointToClient(New Point(e.X, e.Y))
             ' Get the item at this location
-            Dim dropedItem As ListViewItem = lvEnvelopes.GetItemAt(p.X, p.Y)
+            Dim droppedItem As ListViewItem = lvEnvelopes.GetItemAt(p.X, p.Y)
 
-            If dropedItem Is Nothing Then
+            If droppedItem Is Nothing Then
                 Exit Sub
             End If
             ' get the index
-            dropIdx = dropedItem.Index
+            dropIdx = droppedItem.Index
 
             ' build the array of dragged items
             Dim dragItems(lvEnvelopes.SelectedItems.Count) As ListViewItem
@@ -413,11 +412,7 @@ Partial Public Class frmMain
                 End If
 
                 Dim oFromEnv As DataAccessObject.Record = ilvItem.Tag
-                Dim oToEnv As DataAccessObject.Record = dropedItem.Tag
-                Dim sMsg As String = "Dropping text: " & ilvItem.Text & " name: " & oFromEnv.getFieldAsString("sName")
-                sMsg += " Number: " & oFromEnv.getFieldAsString("ident") & " "
-                sMsg += " ON folder text: " & dropedItem.Text & " name: " & oToEnv.getFieldAsString("sName")
-                sMsg += " Number: " & oToEnv.getFieldAsString("ident")
+                Dim oToEnv As DataAccessObject.Record = droppedItem.Tag
 
                 ' frmTransferFolder is the default instance, so its properties are set fresh on
                 ' every drop. The account comes from the target folder's record.
@@ -453,8 +448,8 @@ Partial Public Class frmMain
         ' The drag carries the ListViewItem itself. The account list drags an Integer index
         ' instead, so only folders dragged from this list pass the format check in
         ' lvAccounts_DragDrop.
-        Dim iItem As ListViewItem = lvEnvelopes.Items(lvEnvelopes.SelectedIndices(0))
-        DoDragDrop(iItem, DragDropEffects.Move)
+        Dim lviItem As ListViewItem = lvEnvelopes.Items(lvEnvelopes.SelectedIndices(0))
+        DoDragDrop(lviItem, DragDropEffects.Move)
     End Sub
 
     Private Sub lvAccounts_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lvAccounts.ItemDrag
@@ -468,12 +463,6 @@ Partial Public Class frmMain
 
     Private Sub lvAccounts_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvAccounts.DragDrop
         Dim currentItem As ListViewItem
-        Dim lv As ListView = CType(sender, ListView)
-
-        Dim p As Point = lv.PointToClient(New Point(e.X, e.Y))
-        Dim x As Integer = p.X
-        p = lv.PointToClient(New Point(e.X, e.Y))
-        Dim y As Integer = p.Y
 
         ' The format name matches the full type name of ListViewItem, so only dragged items of
         ' that type are accepted here.

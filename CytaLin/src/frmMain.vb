@@ -60,7 +60,7 @@ Partial Public Class frmMain
     Friend WithEvents LargeIconToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SmallIconToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DetailToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents iIFoldersSmall As System.Windows.Forms.ImageList
+    Friend WithEvents ilFoldersSmall As System.Windows.Forms.ImageList
     Friend WithEvents ListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class
