@@ -143,10 +143,9 @@ Public Class frmBudgetSetup
         Else
             'they want to edit or delete this item
             If optExisting.Checked Then
-                Dim sTitle As String = cmbIncomeSources.Text
                 'disable this group box, enable the income allocation group box
                 'load the existing data
-                LoadExistingData(sTitle)
+                LoadExistingData(cmbIncomeSources.Text)
             End If
             If optDelete.Checked Then
                 If (MessageBox.Show("Are you sure you wish to delete " + cmbIncomeSources.Text + "?", "Are you sure?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
@@ -168,7 +167,7 @@ Public Class frmBudgetSetup
         grpEntryArea.Enabled = True
 
         Dim oLVItem As ListViewItem
-        Dim oRecord As DataAccessObject.Record = New DataAccessObject.Record
+        Dim oRecord As DataAccessObject.Record
         For Each oRecord In lstAllocations
             txtSourceTotalAmount.Text = FormatAmount(oRecord.getFieldAsString(""))
             oLVItem = New ListViewItem(oRecord.getFieldAsString("EnvName"))

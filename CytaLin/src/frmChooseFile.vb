@@ -29,8 +29,7 @@ Public Class frmChooseFile
         ofdOpen.InitialDirectory = Application.StartupPath
 
         If ofdOpen.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim s As String = ofdOpen.FileName
-            m_sSelectedFile = s
+            m_sSelectedFile = ofdOpen.FileName
             Me.Close()
         End If
 
@@ -48,16 +47,12 @@ Public Class frmChooseFile
     End Function
 
     Private Sub cmdCreateNewFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreateNewFile.Click
-        Dim sCreateName As String
-
-
         sfdSave.AddExtension = True
         sfdSave.AutoUpgradeEnabled = True
         sfdSave.DefaultExt = "mfdb"
         sfdSave.Filter = "Money Folders File (*.mfdb)|*.mfdb"
         If sfdSave.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            sCreateName = sfdSave.FileName
-            m_sSelectedFile = sCreateName
+            m_sSelectedFile = sfdSave.FileName
             m_bCreateFile = True
         Else
             ' A cancelled save clears any earlier choice, so CreateFile cannot stay True without a

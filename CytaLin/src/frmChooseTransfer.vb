@@ -88,15 +88,12 @@ Public Class frmChooseTransfer
     End Sub
 
     Private Sub cmdTransfer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransfer.Click
-        Dim roTransferTo As DataAccessObject.Record
-
         If lvEnvToTransfer.SelectedItems.Count < 1 Then
             MessageBox.Show("You must select a folder!", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
 
-        roTransferTo = CType(lvEnvToTransfer.SelectedItems(0).Tag, DataAccessObject.Record)
-        m_roTransferTo = roTransferTo
+        m_roTransferTo = CType(lvEnvToTransfer.SelectedItems(0).Tag, DataAccessObject.Record)
 
         m_sRet = "GOOD"
         ' Closing a dialog only hides it, so the caller can still read Response and ToTransfer.

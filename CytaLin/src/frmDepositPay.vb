@@ -106,8 +106,6 @@ Public Class frmDepositPay
         lvIncomeSource.Columns.Add("Name", lvIncomeSource.Width \ 2)
         lvIncomeSource.Columns.Add("Deposit Amount", lvIncomeSource.Width \ 2)
 
-        roSource = New Record()
-        lvi = New ListViewItem()
         ' load them into the lvIncomeSource listview
         For Each roSource In losources
             lvi = New ListViewItem(roSource.getFieldAsString("SourceName"))
@@ -146,7 +144,6 @@ Public Class frmDepositPay
         Dim validFolders As Boolean
 
         loEnvs = m_oDAO.getIncomeAllocations(m_iAccount, roSourceRec.getFieldAsString("SourceName"))
-        roEnv = New Record()
         validFolders = True ' assume everything is fine until discovered differently
 
         lvPreview.Items.Clear()
@@ -276,8 +273,6 @@ Public Class frmDepositPay
         If m_oDAO.InsertTransaction(0, sDepDate, roSource.getFieldAsString("SourceName"), "", Integer.MaxValue, roSource.getFieldAsString("Amount"), m_iAccount, "N", szUID, oTrans) Then
             ' take the money out of the pay in box and put it into the right envelopes
             loAllocations = m_oDAO.getIncomeAllocations(m_iAccount, roSource.getFieldAsString("SourceName"))
-            roEnvRecord = New Record()
-
             lvPreview.Items.Clear()
 
             bSuccess = True

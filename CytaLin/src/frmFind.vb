@@ -33,7 +33,7 @@ Public Class frmFind
         m_htCurrentEnvelopes = New Hashtable
 
         Dim lstEnvelopes As List(Of DataAccessObject.Record) = m_oDAO.GetEnvelopes(iAccount)
-        Dim oEnvRec As New DataAccessObject.Record
+        Dim oEnvRec As DataAccessObject.Record
         For Each oEnvRec In lstEnvelopes
             cmbEnvelope.Items.Add(oEnvRec.getFieldAsString("sName"))
             ' The display name is the key, so two envelopes with the same name in one account make
@@ -47,7 +47,7 @@ Public Class frmFind
         m_htCurrentAcct = New Hashtable
         cmbAccount.Items.Clear()
 
-        Dim oRec As New DataAccessObject.Record
+        Dim oRec As DataAccessObject.Record
         For Each oRec In lst
             cmbAccount.Items.Add(oRec.getFieldAsString("ShortDesc"))
             ' Account short descriptions act as keys and must be unique, or Add throws.
@@ -248,11 +248,11 @@ Public Class frmFind
         Dim oDt As DataGridViewTextBoxCell = dgvSearchResults.SelectedRows(0).Cells("Date")
         Dim oEnv As DataGridViewTextBoxCell = dgvSearchResults.SelectedRows(0).Cells("EnvName")
         Dim oPayTo As DataGridViewTextBoxCell = dgvSearchResults.SelectedRows(0).Cells("PayTo")
-        Dim oTransfRec As DataGridViewTextBoxCell = dgvSearchResults.SelectedRows(0).Cells("Cleared")
+        Dim oCleared As DataGridViewTextBoxCell = dgvSearchResults.SelectedRows(0).Cells("Cleared")
 
         ' A folder transfer is marked by "X" in the Cleared column, the same code the grid shows
         ' as "Folder Transfer", and it cannot be deleted here.
-        If oTransfRec.Value = "X" Then
+        If oCleared.Value = "X" Then
             MessageBox.Show("The selected transaction is an internal transaction (Folder transfer) and cannot be deleted.", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If

@@ -63,12 +63,11 @@ Public Class frmReconcile
 
     Private Sub LoadCredits()
         Dim oTranList As List(Of Record)
-        Dim rTransaction As New Record
+        Dim rTransaction As Record
         Dim bChecked As Boolean
-        Dim dBalance As Decimal
         Dim lvi As ListViewItem
 
-        oTranList = m_oDAO.getUnBalancedTransactions(m_roAccount.getFieldAsInt("ident"), False)
+        oTranList = m_oDAO.getUnBalancedTransactions(m_roAccount.getFieldAsInt("ident"), CREDIT)
         lvCredits.Items.Clear()
         lvCredits.Columns.Clear()
         lvCredits.Columns.Add("")
@@ -95,19 +94,17 @@ Public Class frmReconcile
             If bChecked Then lvi.Checked = True
             lvi.Tag = rTransaction
             lvCredits.Items.Add(lvi)
-            dBalance = rTransaction.getFieldAsString("Amount")
         Next
     End Sub
 
     Private Sub LoadDebits()
         Dim oTranList As List(Of Record)
-        Dim rTransaction As New Record
+        Dim rTransaction As Record
         Dim bChecked As Boolean
-        Dim dBalance As Decimal
         Dim lvi As ListViewItem
 
-        ' True selects payments here; LoadCredits passes False to get deposits.
-        oTranList = m_oDAO.getUnBalancedTransactions(m_roAccount.getFieldAsInt("ident"), True)
+        ' DEBIT selects payments here; LoadCredits passes CREDIT to get deposits.
+        oTranList = m_oDAO.getUnBalancedTransactions(m_roAccount.getFieldAsInt("ident"), DEBIT)
         lvDebits.Items.Clear()
         lvDebits.Columns.Clear()
         ' The item's own text is left empty, so the first column holds only the checkbox and the
@@ -139,7 +136,6 @@ Public Class frmReconcile
             If bChecked Then lvi.Checked = True
             lvi.Tag = rTransaction
             lvDebits.Items.Add(lvi)
-            dBalance = rTransaction.getFieldAsString("Amount")
         Next
     End Sub
 
@@ -198,8 +194,8 @@ Public Class frmReconcile
     End Function
 
     Private Sub GetUnclearedBalance()
-        Dim lvi As New ListViewItem()
-        Dim rTransaction As New Record()
+        Dim lvi As ListViewItem
+        Dim rTransaction As Record
         Dim dAmount As Decimal
 
         dUnclearedChecks = 0.0
