@@ -13,7 +13,7 @@ Public Class DataAccess
     ''' for about the first 2.1 billion rows. A negative ident is a valid key.
     ''' </summary>
     Private Const m_sAccountsCreate As String = "create table [Accounts]( ident int IDENTITY (-2100000000,1) Primary Key,ShortDesc nvarchar(100) NOT NULL,AcctType nvarchar(1),Url nvarchar(250),Username nvarchar(50),password nvarchar(50))"
-    Private Const m_sEnvelopCreate As String = "create table Envelopes (ident int IDENTITY (-2100000000,1) Primary Key,sName nvarchar(50),iAccountIdent int)"
+    Private Const m_sEnvelopesCreate As String = "create table Envelopes (ident int IDENTITY (-2100000000,1) Primary Key,sName nvarchar(50),iAccountIdent int)"
     ''' <summary>
     ''' The table name is bracketed because TRANSACTION is a reserved word. Date is text of at most
     ''' 8 characters, so every ORDER BY Date below sorts by string rather than by calendar. Cleared
@@ -178,7 +178,7 @@ Public Class DataAccess
     ''' Gets all the unchecked transactions for the account
     ''' </summary>
     Public Function getUnBalancedTransactions(ByVal iAccountIdent As Integer, ByVal bDebits As Boolean) As List(Of Record)
-        Dim sSql, sTmp As String
+        Dim sSql As String
 
         sSql = "SELECT        x.ident, x.CheckNum, x.Date, x.PayTo, Envelopes.sName, x.Memo, x.Amount, Accounts.ShortDesc, x.Cleared, SUM(y.Amount) AS balance "
         sSql &= "FROM            [Transaction] AS x INNER JOIN "
@@ -418,13 +418,13 @@ Public Class DataAccess
     Public Function CreateTables() As Boolean
         Try
 
-            Dim bRet As Boolean = executeNonQuery(DataAccess.m_sAccountsCreate)
+            Dim bRet As Boolean = executeNonQuery(m_sAccountsCreate)
 
-            bRet = executeNonQuery(DataAccess.m_sEnvelopCreate) And bRet
+            bRet = executeNonQuery(m_sEnvelopesCreate) And bRet
 
-            bRet = executeNonQuery(DataAccess.m_sTransactionCreate) And bRet
+            bRet = executeNonQuery(m_sTransactionCreate) And bRet
 
-            bRet = executeNonQuery(DataAccess.m_sIncomeSourcesCreate) And bRet
+            bRet = executeNonQuery(m_sIncomeSourcesCreate) And bRet
             Return bRet
         Catch ex As Exception
             logger.Error("Exception creating tables: " & ex.Message)

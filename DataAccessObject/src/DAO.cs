@@ -361,9 +361,9 @@ namespace DataAccessObject
         {
             try
             {
-                short iFields = (short)reader.FieldCount;
+                int iFields = reader.FieldCount;
                 Record rRec = new Record();
-                for (short i = 0; i <= iFields - 1; i++)
+                for (int i = 0; i <= iFields - 1; i++)
                 {
                     rRec.setFieldValue(reader.GetName(i), reader.GetValue(i));
                 }

@@ -8,13 +8,13 @@ namespace DataAccessObject
         private readonly log4net.ILog logger;
         //Hashtable, code incase needed to dynamically expand record by
         //context on what records fields are set
-        private Hashtable alFields;
+        private Hashtable htFields;
         #region Constructors
 
         public Record()
         {
             logger = log4net.LogManager.GetLogger(typeof(Record));
-            alFields = new Hashtable();
+            htFields = new Hashtable();
         }
 
         #endregion
@@ -27,7 +27,7 @@ namespace DataAccessObject
         public ArrayList getFieldNames()
         {
             ArrayList alRetVal = new ArrayList();      
-            foreach(DictionaryEntry dDict in alFields)
+            foreach(DictionaryEntry dDict in htFields)
                 alRetVal.Add(Convert.ToString(dDict.Key));
              
             return alRetVal;
@@ -40,10 +40,10 @@ namespace DataAccessObject
         {
             try
             {
-                if (alFields.ContainsKey(sName) == true)
-                    alFields[sName] = oValue;
+                if (htFields.ContainsKey(sName) == true)
+                    htFields[sName] = oValue;
                 else
-                    alFields.Add(sName, oValue);
+                    htFields.Add(sName, oValue);
             }
             catch (Exception e)
             {
@@ -58,8 +58,8 @@ namespace DataAccessObject
         {
             try
             {
-                if (alFields.ContainsKey(sName) == true)
-                    return Convert.ToString(alFields[sName]);
+                if (htFields.ContainsKey(sName) == true)
+                    return Convert.ToString(htFields[sName]);
                 else
                     return "";
             }
@@ -77,8 +77,8 @@ namespace DataAccessObject
         {
             try
             {
-                if (alFields.ContainsKey(sName) == true)
-                    return Convert.ToInt32(alFields[sName]);
+                if (htFields.ContainsKey(sName) == true)
+                    return Convert.ToInt32(htFields[sName]);
                 else
                     return 0;
             }
@@ -96,8 +96,8 @@ namespace DataAccessObject
         {
             try
             {
-                if (alFields.ContainsKey(sName) == true)
-                    return Convert.ToBoolean(alFields[sName]);
+                if (htFields.ContainsKey(sName) == true)
+                    return Convert.ToBoolean(htFields[sName]);
                 else
                     return false;
             }
