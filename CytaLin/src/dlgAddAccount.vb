@@ -137,7 +137,7 @@ Public Class dlgAddAccount
         lbCurrentAccounts.Items.Clear()
         m_htNames.Clear()
 
-        Dim roTemp As New Record
+        Dim roTemp As Record
         For Each roTemp In oAccounts
             lbCurrentAccounts.Items.Add(roTemp.getFieldAsString("ShortDesc"))
             ' Keys are upper-cased, so Add throws if two stored names differ only in case.
