@@ -55,14 +55,21 @@ Friend Module Ui
         Private ReadOnly m_tmr As New Timer With {.Interval = 30}
         ' Forms whose answer is still running: a window they open is answered first.
         Private ReadOnly m_hsBusy As New HashSet(Of Form)
+        ' Only the newest set of answers answers: one made inside an answer holds the windows
+        ' that answer opens, and the set around it waits until it is disposed.
+        Private Shared s_newest As Answers
+        Private ReadOnly m_outer As Answers
 
         Public Sub New(ByVal answers() As Action(Of Form))
             m_qAnswers = New Queue(Of Action(Of Form))(answers)
+            m_outer = s_newest
+            s_newest = Me
             AddHandler m_tmr.Tick, AddressOf Tick
             m_tmr.Start()
         End Sub
 
         Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+            If s_newest IsNot Me Then Exit Sub
             Dim top As Form = Nothing
             For Each f As Form In Application.OpenForms
                 If f.Visible AndAlso f.Modal Then top = f
@@ -83,6 +90,7 @@ Friend Module Ui
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
+            s_newest = m_outer
             m_tmr.Stop()
             m_tmr.Dispose()
         End Sub
